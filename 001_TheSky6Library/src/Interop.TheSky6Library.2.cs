@@ -97,7 +97,7 @@ namespace TheSky6Library
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get_Name([In] int Index);
         [DispId(4), TypeLibFunc(0x40)]
-        public virtual extern void Fill([In, ComAliasName("TheSky6Library.skMyFOVReferenceFrame")] skMyFOVReferenceFrame __MIDL_0010, [In, ComAliasName("TheSky6Library.skMyFOVShape")] skMyFOVShape __MIDL_0011, [In, ComAliasName("TheSky6Library.skMyFOVElement")] skMyFOVElement __MIDL_0012);
+        public virtual extern void Fill([In, ComAliasName("TheSky6Library.skMyFOVReferenceFrame")] __MIDL_IMyFOVs_0004 __MIDL_0010, [In, ComAliasName("TheSky6Library.skMyFOVShape")] __MIDL_IMyFOVs_0003 __MIDL_0011, [In, ComAliasName("TheSky6Library.skMyFOVElement")] __MIDL_IMyFOVs_0001 __MIDL_0012);
     }
 
     [Guid("F3D9856F-D15A-489F-A2A6-258D3EC41D10"), ComSourceInterfaces("TheSky6Library._IObjectInformationEvents\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
