@@ -330,7 +330,7 @@ errorX:
             Select Case ScopeType
                 Case "ASCOM"
                     ' Mounts without async support are skipped silently.
-                    If Scope.CanSlaveAsync = False Then Exit Sub
+                    If Scope.CanSlewAsync = False Then Exit Sub
                     If Scope.AtPark Then Exit Sub
                     Tracking = False
                     Scope.SlewToAltAzAsync(Az, Alt)
@@ -362,7 +362,7 @@ errorX:
         Else
             Select Case ScopeType
                 Case "ASCOM"
-                    If Scope.CanSlaveAsync = False Then Exit Sub
+                    If Scope.CanSlewAsync = False Then Exit Sub
                     If Scope.AtPark Then Exit Sub
                     Tracking = False
                     Scope.SlewToCoordinatesAsync(Ra, Dec)
@@ -586,8 +586,8 @@ errorX:
                 Return ObjectName
             End If
             ' The two catalogue names are joined by a line break for a two-line label.
-            ObjectName = TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.sk6ObjInfoProp_NAME1).ToString & vbNewLine
-            ObjectName &= TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.sk6ObjInfoProp_NAME2).ToString
+            ObjectName = TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.skObjInfoProp_NAME1).ToString & vbNewLine
+            ObjectName &= TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.skObjInfoProp_NAME2).ToString
 
             Return ObjectName
 errorX:
@@ -608,7 +608,7 @@ errorX:
             If TheSky6ObjectInfo Is Nothing Then
                 Return ObjectName
             End If
-            ObjectName = TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.sk6ObjInfoProp_NAME1).ToString
+            ObjectName = TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.skObjInfoProp_NAME1).ToString
 
             Return ObjectName
 errorX:
@@ -629,7 +629,7 @@ errorX:
             End If
             ' RA is formatted as sexagesimal hours; the other coordinates are formatted as
             ' sexagesimal degrees.
-            ObjectVal = Astro32.FmtSexaHour(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.sk6ObjInfoProp_RA_NOW), True)
+            ObjectVal = Astro32.FmtSexaHour(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.skObjInfoProp_RA_NOW), True)
             Return ObjectVal
 errorX:
             On Error GoTo 0
@@ -648,7 +648,7 @@ errorX:
             If TheSky6ObjectInfo Is Nothing Then
                 Return ObjectVal
             End If
-            ObjectVal = Astro32.FmtSexa(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.sk6ObjInfoProp_DEC_NOW), True)
+            ObjectVal = Astro32.FmtSexa(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.skObjInfoProp_DEC_NOW), True)
             Return ObjectVal
 errorX:
             On Error GoTo 0
@@ -665,7 +665,7 @@ errorX:
             If TheSky6ObjectInfo Is Nothing Then
                 Return ObjectVal
             End If
-            ObjectVal = Astro32.FmtSexa(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.sk6ObjInfoProp_ALT), True)
+            ObjectVal = Astro32.FmtSexa(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.skObjInfoProp_ALT), True)
             Return ObjectVal
 errorX:
             On Error GoTo 0
@@ -682,7 +682,7 @@ errorX:
             If TheSky6ObjectInfo Is Nothing Then
                 Return ObjectVal
             End If
-            ObjectVal = Astro32.FmtSexa(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.sk6ObjInfoProp_AZM), True)
+            ObjectVal = Astro32.FmtSexa(TheSky6ObjectInfo.Property(TheSky6Library.SkObjectInformationProperty.skObjInfoProp_AZM), True)
             Return ObjectVal
 errorX:
             On Error GoTo 0

@@ -242,7 +242,7 @@ Public Class Dome
 
     Public Property Slaved() As Boolean Implements ASCOM.Interface.IDome.Slaved
         Get
-            MyRoof.Sleved()
+            Return MyRoof.Sleved()
         End Get
         Set(ByVal Value As Boolean)
             Throw New PropertyNotImplementedException("Slaved", True)
@@ -259,7 +259,7 @@ Public Class Dome
 
     Public ReadOnly Property Slewing() As Boolean Implements ASCOM.Interface.IDome.Slewing
         Get
-            MyRoof.Slewing()
+            Return MyRoof.Slewing()
         End Get
     End Property
 
