@@ -282,15 +282,16 @@ Public Module MyRoof
     End Function
 
     ''' <summary>
-    ''' The position rounded to Def_Precision ("10 degrees" to "1 seconds") as text, so that two
-    ''' positions within the same step give the same text.
+    ''' The position in degrees rounded to Def_Precision ("10 degrees" to "1 seconds") as text,
+    ''' so that two positions within the same step give the same text.
     ''' </summary>
     Public Function RoundPosition(ByVal Position As Double) As String
         Dim Parts() As String = My.Settings.Def_Precision.Split(" "c)
-        Dim Stp As Double = Val(Parts(0))
-        If Parts(1).StartsWith("minute") Then Stp /= 60
-        If Parts(1).StartsWith("second") Then Stp /= 3600
-        Return CStr(FmtSexa(Math.Round(Position / Stp) * Stp, True))
+        ' Steps per degree: "10 degrees" gives 0.1, "10 seconds" gives 360.
+        Dim Scale As Double = 1 / Val(Parts(0))
+        If Parts(1).StartsWith("minute") Then Scale *= 60
+        If Parts(1).StartsWith("second") Then Scale *= 3600
+        Return (Math.Round(Position * Scale) / Scale).ToString("0.000000", Globalization.CultureInfo.InvariantCulture)
     End Function
 
 #End Region
