@@ -303,7 +303,7 @@ Partial Class Monitor
         '
         'Label1
         '
-        Me.Label1.Location = New System.Drawing.Point(6, 16)
+        Me.Label1.Location = New System.Drawing.Point(4, 16)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(32, 15)
         Me.Label1.Text = "Alt:"
@@ -311,15 +311,15 @@ Partial Class Monitor
         '
         'TelescopeAlt
         '
-        Me.TelescopeAlt.Location = New System.Drawing.Point(38, 16)
+        Me.TelescopeAlt.Location = New System.Drawing.Point(36, 16)
         Me.TelescopeAlt.Name = "TelescopeAlt"
-        Me.TelescopeAlt.Size = New System.Drawing.Size(72, 15)
+        Me.TelescopeAlt.Size = New System.Drawing.Size(86, 15)
         Me.TelescopeAlt.Text = "+???.??.??"
         Me.GroupBox2.Controls.Add(Me.TelescopeAlt)
         '
         'Label3
         '
-        Me.Label3.Location = New System.Drawing.Point(6, 34)
+        Me.Label3.Location = New System.Drawing.Point(4, 34)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(32, 15)
         Me.Label3.Text = "Az:"
@@ -327,15 +327,15 @@ Partial Class Monitor
         '
         'TelescopeAz
         '
-        Me.TelescopeAz.Location = New System.Drawing.Point(38, 34)
+        Me.TelescopeAz.Location = New System.Drawing.Point(36, 34)
         Me.TelescopeAz.Name = "TelescopeAz"
-        Me.TelescopeAz.Size = New System.Drawing.Size(72, 15)
+        Me.TelescopeAz.Size = New System.Drawing.Size(86, 15)
         Me.TelescopeAz.Text = "+???.??.??"
         Me.GroupBox2.Controls.Add(Me.TelescopeAz)
         '
         'Label4
         '
-        Me.Label4.Location = New System.Drawing.Point(6, 52)
+        Me.Label4.Location = New System.Drawing.Point(4, 52)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(32, 15)
         Me.Label4.Text = "RA:"
@@ -343,15 +343,15 @@ Partial Class Monitor
         '
         'TelescopeRa
         '
-        Me.TelescopeRa.Location = New System.Drawing.Point(38, 52)
+        Me.TelescopeRa.Location = New System.Drawing.Point(36, 52)
         Me.TelescopeRa.Name = "TelescopeRa"
-        Me.TelescopeRa.Size = New System.Drawing.Size(72, 15)
+        Me.TelescopeRa.Size = New System.Drawing.Size(86, 15)
         Me.TelescopeRa.Text = "+???.??.??"
         Me.GroupBox2.Controls.Add(Me.TelescopeRa)
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(6, 70)
+        Me.Label5.Location = New System.Drawing.Point(4, 70)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(32, 15)
         Me.Label5.Text = "Dec:"
@@ -359,41 +359,41 @@ Partial Class Monitor
         '
         'TelescopeDec
         '
-        Me.TelescopeDec.Location = New System.Drawing.Point(38, 70)
+        Me.TelescopeDec.Location = New System.Drawing.Point(36, 70)
         Me.TelescopeDec.Name = "TelescopeDec"
-        Me.TelescopeDec.Size = New System.Drawing.Size(72, 15)
+        Me.TelescopeDec.Size = New System.Drawing.Size(86, 15)
         Me.TelescopeDec.Text = "+???.??.??"
         Me.GroupBox2.Controls.Add(Me.TelescopeDec)
         '
         'TelescopeAtPark
         '
-        Me.TelescopeAtPark.Location = New System.Drawing.Point(112, 16)
+        Me.TelescopeAtPark.Location = New System.Drawing.Point(124, 16)
         Me.TelescopeAtPark.Name = "TelescopeAtPark"
-        Me.TelescopeAtPark.Size = New System.Drawing.Size(92, 15)
+        Me.TelescopeAtPark.Size = New System.Drawing.Size(80, 15)
         Me.TelescopeAtPark.Text = "UnKnown"
         Me.GroupBox2.Controls.Add(Me.TelescopeAtPark)
         '
         'ButtonTelescopeConnect
         '
-        Me.ButtonTelescopeConnect.Location = New System.Drawing.Point(112, 33)
+        Me.ButtonTelescopeConnect.Location = New System.Drawing.Point(124, 33)
         Me.ButtonTelescopeConnect.Name = "ButtonTelescopeConnect"
-        Me.ButtonTelescopeConnect.Size = New System.Drawing.Size(92, 22)
+        Me.ButtonTelescopeConnect.Size = New System.Drawing.Size(80, 22)
         Me.ButtonTelescopeConnect.Text = "Connect"
         Me.GroupBox2.Controls.Add(Me.ButtonTelescopeConnect)
         '
         'ButtonTelescopeHome
         '
-        Me.ButtonTelescopeHome.Location = New System.Drawing.Point(112, 57)
+        Me.ButtonTelescopeHome.Location = New System.Drawing.Point(124, 57)
         Me.ButtonTelescopeHome.Name = "ButtonTelescopeHome"
-        Me.ButtonTelescopeHome.Size = New System.Drawing.Size(45, 22)
+        Me.ButtonTelescopeHome.Size = New System.Drawing.Size(39, 22)
         Me.ButtonTelescopeHome.Text = "Home"
         Me.GroupBox2.Controls.Add(Me.ButtonTelescopeHome)
         '
         'ButtonTelescopePark
         '
-        Me.ButtonTelescopePark.Location = New System.Drawing.Point(159, 57)
+        Me.ButtonTelescopePark.Location = New System.Drawing.Point(165, 57)
         Me.ButtonTelescopePark.Name = "ButtonTelescopePark"
-        Me.ButtonTelescopePark.Size = New System.Drawing.Size(45, 22)
+        Me.ButtonTelescopePark.Size = New System.Drawing.Size(39, 22)
         Me.ButtonTelescopePark.Text = "Park"
         Me.GroupBox2.Controls.Add(Me.ButtonTelescopePark)
         '
