@@ -14,7 +14,7 @@ all: stubs
 	dotnet build -c Release -v q -nologo 001_TheSky6Library/src/TheSky6Library.csproj
 	dotnet build -c Release -v q -nologo 003_ASCOMSolviRa/tests/ASCOMSolviRa.Tests.vbproj
 
-stubs: stubs/bin/libftd2xx.so stubs/bin/libavicap32.so stubs/bin/libuser32.so
+stubs: stubs/bin/libftd2xx.so stubs/bin/libk8055d.so stubs/bin/libavicap32.so stubs/bin/libuser32.so
 
 stubs/bin/libuser32.so: stubs/user32.c stubs/bin/libavicap32.so
 	gcc -shared -fPIC -Wall -O2 -o $@ $< -Lstubs/bin -lavicap32 -Wl,-rpath,'$$ORIGIN'
