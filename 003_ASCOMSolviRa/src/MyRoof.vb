@@ -19,8 +19,9 @@ Public Module MyRoof
 
     ' When the running roof or shutter move started, for the Def_Max*OpeningTime limits.
     Private MoveStartTime As DateTime
-    ' MaxIm DL's camera, linked by MaximDLInit.
+    ' MaxIm DL's camera, linked by MaximDLInit, and its file format code for BMP.
     Private MaxImCamera As Object = Nothing
+    Private Const mxBMP As Integer = 8
 
 #Region "Commands"
 
@@ -389,7 +390,7 @@ Public Module MyRoof
     ''' </summary>
     Public Sub SetMaximPicture()
         If MaxImCamera Is Nothing Then Exit Sub
-        MaxImCamera.SaveImage(TempFile(My.Settings.MaximBMPFileName))
+        MaxImCamera.Document.SaveFile(TempFile(My.Settings.MaximBMPFileName), mxBMP, True)
         If objMonitor IsNot Nothing Then objMonitor.MaxImFileName.Text = My.Settings.MaximBMPFileName
     End Sub
 
