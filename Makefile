@@ -25,7 +25,7 @@ stubs: stubs/bin/libftd2xx.so stubs/bin/libk8055d.so stubs/bin/libavicap32.so st
 stubs/bin/libuser32.so: stubs/user32.c stubs/bin/libavicap32.so
 	gcc -shared -fPIC -Wall -O2 -o $@ $< -Lstubs/bin -lavicap32 -Wl,-rpath,'$$ORIGIN'
 
-stubs/bin/lib%.so: stubs/%.c
+stubs/bin/lib%.so: stubs/%.c stubs/inputs.h
 	mkdir -p stubs/bin
 	gcc -shared -fPIC -Wall -O2 -o $@ $<
 

@@ -11,6 +11,7 @@
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
+#include "inputs.h"
 
 #define FT_OK 0
 #define FT_INVALID_HANDLE 1
@@ -30,20 +31,7 @@ static uint16_t debounce;
 static uint8_t rx[16];
 static uint32_t rx_len;
 
-static int input(const char *name)
-{
-    const char *path = getenv("MIVEVIA_INPUTS");
-    char line[128], key[32];
-    int value, found = 0;
-    FILE *f = path ? fopen(path, "r") : NULL;
-    if (!f)
-        return 0;
-    while (fgets(line, sizeof line, f))
-        if (sscanf(line, " %31[^= ] = %d", key, &value) == 2 && strcmp(key, name) == 0)
-            found = value;
-    fclose(f);
-    return found;
-}
+static int input(const char *name) { return input_value("MIVEVIA_INPUTS", name); }
 
 static int16_t clamp(int32_t v)
 {

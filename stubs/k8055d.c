@@ -7,23 +7,11 @@
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
+#include "inputs.h"
 
 static int open_address = -1, outputs, pulses_at_reset[2], debounce[2];
 
-static int input(const char *name)
-{
-    const char *path = getenv("K8055_INPUTS");
-    char line[128], key[32];
-    int value, found = 0;
-    FILE *f = path ? fopen(path, "r") : NULL;
-    if (!f)
-        return 0;
-    while (fgets(line, sizeof line, f))
-        if (sscanf(line, " %31[^= ] = %d", key, &value) == 2 && strcmp(key, name) == 0)
-            found = value;
-    fclose(f);
-    return found;
-}
+static int input(const char *name) { return input_value("K8055_INPUTS", name); }
 
 static void save_state(void)
 {

@@ -15,11 +15,7 @@ Public Class DomeTests
         Settings.Def_IoCardName = "no Card"
         Settings.Def_ParkSensorType = "Do not Use AtPark"
         Settings.Def_MaxRoofOpeningTime = 60
-        MyRoof.m_scope = Nothing
-        MyRoof.card = New CardIo
-        MyRoof.card.Card_Select(CardIo.TCardTypes.stNoCard)
-        MyRoof.card.CardOpen()
-        MyRoof.Action = MiveViaCard.TAction.doNothing
+        UseNoCard()
     End Sub
 
     <Fact>

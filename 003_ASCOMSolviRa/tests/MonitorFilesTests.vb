@@ -23,10 +23,7 @@ Public Class MonitorFilesTests
         Settings.FtpWebCamHeight = 0
         Settings.FtpCCDWidth = 64
         Settings.FtpCCDHeight = 48
-        MyRoof.m_scope = Nothing
-        MyRoof.card = New CardIo
-        MyRoof.card.Card_Select(CardIo.TCardTypes.stNoCard)
-        MyRoof.card.CardOpen()
+        UseNoCard()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

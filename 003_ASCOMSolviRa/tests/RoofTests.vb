@@ -13,12 +13,7 @@ Public Class RoofTests
         Settings.Def_ParkSensorType = "Do not Use AtPark"
         Settings.Def_MaxRoofOpeningTime = 60
         Settings.Def_UseShutter = False
-        MyRoof.m_scope = Nothing
-        MyRoof.card = New CardIo
-        MyRoof.card.Card_Select(CardIo.TCardTypes.stNoCard)
-        MyRoof.card.CardOpen()
-        MyRoof.Action = MiveViaCard.TAction.doNothing
-        MyRoof.ScriptAction = 0
+        UseNoCard()
     End Sub
 
     Private Function RoofRelays() As String

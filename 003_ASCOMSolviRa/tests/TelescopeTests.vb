@@ -10,9 +10,7 @@ Public Class TelescopeTests
 
     Public Sub New()
         Settings.Def_Sync_Slave = True
-        MyRoof.card = New CardIo
-        MyRoof.card.Card_Select(CardIo.TCardTypes.stNoCard)
-        MyRoof.card.CardOpen()
+        UseNoCard()
         MyRoof.card.TelescopeOnOff = CheckState.Checked
         Scope = New Class_Telescope("ASCOM")
         Scope.Connect("ASCOM") = True
