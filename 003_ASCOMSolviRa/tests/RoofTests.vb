@@ -40,6 +40,21 @@ Public Class RoofTests
     End Sub
 
     <Fact>
+    Public Sub SavedSettingsKeepTheDefaultsOfThoseNotChanged()
+        Dim OldName As String = Settings.Def_Relays_Name_8
+        Try
+            Settings.Def_Relays_Name_8 = "Dew heater"
+            Settings.Save()
+            Settings.Reload()
+            Assert.Equal("Dew heater", Settings.Def_Relays_Name_8)
+            Assert.Equal("Shutter On/Off", Settings.Def_Relays_Name_1)
+        Finally
+            Settings.Def_Relays_Name_8 = OldName
+            Settings.Save()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RoofOpenTurnsTheRoofRelaysToOpeningAndRoofStopStopsThem()
         MyRoof.Action = MiveViaCard.TAction.RoofOpen
         MyRoof.CommandProcesor()
