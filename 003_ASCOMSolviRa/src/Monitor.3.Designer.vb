@@ -730,6 +730,7 @@ Partial Class Monitor
         Me.WebCamPreview.Location = New System.Drawing.Point(212, 26)
         Me.WebCamPreview.Name = "WebCamPreview"
         Me.WebCamPreview.Size = New System.Drawing.Size(100, 75)
+        Me.WebCamPreview.BackgroundImage = My.Resources.Resources.WebCamOff
         Me.WebCamPreview.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.WebCamPreview.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
         Me.TabPage2.Controls.Add(Me.WebCamPreview)

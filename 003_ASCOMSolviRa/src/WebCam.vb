@@ -23,6 +23,7 @@ Public Module WebCam
 
     Public VideoSource As Integer = 0
     Private hCapture As IntPtr = IntPtr.Zero
+    Private PreviewBox As PictureBox
 
     Public Sub ListVideoSources(ByVal Sources As ComboBox)
         Sources.Items.Clear()
@@ -42,6 +43,7 @@ Public Module WebCam
         SendMessage(hCapture, WM_CAP_SET_SCALE, 1, 0)
         SendMessage(hCapture, WM_CAP_SET_PREVIEWRATE, 66, 0)
         SendMessage(hCapture, WM_CAP_SET_PREVIEW, 1, 0)
+        PreviewBox = Box
         Box.Image = GrabFrame()
     End Sub
 
@@ -50,6 +52,7 @@ Public Module WebCam
         SendMessage(hCapture, WM_CAP_DRIVER_DISCONNECT, VideoSource, 0)
         DestroyWindow(hCapture)
         hCapture = IntPtr.Zero
+        PreviewBox.Image = Nothing
     End Sub
 
     ''' <summary>

@@ -114,6 +114,22 @@ Public Class MonitorFilesTests
     End Sub
 
     <Fact>
+    Public Sub WebCamOffLeavesNoFrameOverTheOffPicture()
+        Dim Window As New Monitor
+        Try
+            Window.Show()
+            Window.WebCamOnOff.Checked = True
+            Assert.NotNull(Window.WebCamPreview.Image)
+            Window.WebCamOnOff.Checked = False
+            Assert.Null(Window.WebCamPreview.Image)
+            Assert.NotNull(Window.WebCamPreview.BackgroundImage)
+        Finally
+            Window.Close()
+            MyRoof.objMonitor = Nothing
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CameraStatusFollowsTheMaxImLink()
         Assert.Equal("Not linked", MyRoof.GetCCDCameraStatus())
         MyRoof.MaximDLInit()
