@@ -38,6 +38,7 @@ Public Module MyRoof
                 Action_Shutter(Action = MiveViaCard.TAction.ShutterOpen)
             Case MiveViaCard.TAction.ShutterStop
                 card.ShutterStop = CheckState.Checked
+                card.ShutterCommand = MiveViaCard.TShutterState.ShutterStop
                 Action = MiveViaCard.TAction.doNothing
             Case MiveViaCard.TAction.RoofIsOpening
                 WatchMove(True, MiveViaCard.TInpRole.RoofOpen, My.Settings.Def_MaxRoofOpeningTime)
@@ -110,6 +111,7 @@ Public Module MyRoof
         Action = MiveViaCard.TAction.doNothing
         If Not My.Settings.Def_UseShutter Then Exit Sub
         SwitchRelays(False, Open)
+        card.ShutterCommand = IIf(Open, MiveViaCard.TShutterState.ShutterIsOpening, MiveViaCard.TShutterState.ShutterIsClosing)
         Action = IIf(Open, MiveViaCard.TAction.ShutterIsOpening, MiveViaCard.TAction.ShutterIsClosing)
     End Sub
 
@@ -121,6 +123,7 @@ Public Module MyRoof
         Dim TimedOut As Boolean = Now.Subtract(MoveStartTime).TotalSeconds > MaxSeconds
         If card(EndSensor) <> CheckState.Checked And Not TimedOut Then Exit Sub
         If Roof Then card.RoofStop = CheckState.Checked Else card.ShutterStop = CheckState.Checked
+        If Not Roof Then card.ShutterCommand = MiveViaCard.TShutterState.ShutterStop
         If TimedOut Then ApdateLabelLog(Action.ToString & " stopped after " & MaxSeconds & " s - " & Now)
         Action = MiveViaCard.TAction.doNothing
     End Sub
@@ -130,6 +133,7 @@ Public Module MyRoof
         Action = MiveViaCard.TAction.doNothing
         card.RoofStop = CheckState.Checked
         card.ShutterStop = CheckState.Checked
+        card.ShutterCommand = MiveViaCard.TShutterState.ShutterStop
     End Sub
 
 #End Region

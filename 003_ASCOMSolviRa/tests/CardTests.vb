@@ -124,4 +124,19 @@ Public Class CardTests
         Assert.Equal("Roof Error", Card.RoofStateTxt)
     End Sub
 
+    <Fact>
+    Public Sub K8055ShutterReadsOpeningUntilItsOpenSensor()
+        Settings.Def_UseShutter = True
+        Open(CardIo.TCardTypes.stVellmanK8055)
+        MyRoof.Action = MiveViaCard.TAction.ShutterOpen
+        MyRoof.CommandProcesor()
+        Assert.Equal(MiveViaCard.TShutterState.ShutterIsOpening, Card.ShutterState)
+        Assert.Equal("Opening Now", MyRoof.GetShutterState())
+        Sensors(CardIo.TCardTypes.stVellmanK8055, 2)
+        MyRoof.CommandProcesor()
+        Assert.Equal(CheckState.Checked, Card.ShutterStop)
+        Assert.Equal(MiveViaCard.TShutterState.ShutterIsOpen, Card.ShutterState)
+        Assert.Equal("Open", MyRoof.GetShutterState())
+    End Sub
+
 End Class
