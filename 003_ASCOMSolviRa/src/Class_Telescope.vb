@@ -522,8 +522,9 @@ errorX:
             End If
 
             ' Precedence: Slewing overrides everything. A powered mount shows AtPark, or OnLine
-            ' when connected; an unpowered one can still show Power Off AtPark.
-            Dim Scope_PowerOn As Boolean = (MyRoof.card.TelescopeOnOff = CheckState.Checked)
+            ' when connected; an unpowered one can still show Power Off AtPark. With no card, the
+            ' power counts as on, as in Connect, which then asks the driver directly.
+            Dim Scope_PowerOn As Boolean = (MyRoof.card Is Nothing) OrElse (MyRoof.card.TelescopeOnOff = CheckState.Checked)
             ' Reads Alt, Az and the park state on every call, and an AtPark error disposes the
             ' telescope.
             Dim Scope_AtPark As Boolean = AtPark(My.Settings.Def_ParkSensorType, Alt, Az, My.Settings.Def_TelescopeAtPark_Alt, My.Settings.Def_TelescopeAtPark_Az)

@@ -168,8 +168,8 @@ Public Class MiveViaCard
     Private mOut(8) As CheckState
 
     ' Name
-    Private mInputName() As String = DefInputName
-    Private mOutputName() As String = DefOutputName
+    Private mInputName() As String = DefInputName.Clone()
+    Private mOutputName() As String = DefOutputName.Clone()
 
     ' Role
     Private mInpRole(5) As TInpRole
@@ -245,7 +245,7 @@ Public Class MiveViaCard
 
         Get
 
-            Select Case i
+            Select Case OutRole(i) ' Hardware OUTPUT channel of the role
 
                 Case TOutRole.ShutterOnOff
                     Return Out1
@@ -778,7 +778,7 @@ Public Class MiveViaCard
 
     ''' <summary>
     ''' True when power is on and direction is off. The setter drives only the direction relay,
-    ''' so a full move takes both this setter and ShutterOpen.
+    ''' off for Checked and on for Unchecked, so a full move takes both this setter and ShutterOpen.
     ''' </summary>
     Public Property ShutterClose() As CheckState
         Get
@@ -794,7 +794,8 @@ Public Class MiveViaCard
         End Get
 
         Set(ByVal value As CheckState)
-            setStateOutDigitalChannel(TOutRole.ShutterOpenClose, value)
+            If value = CheckState.Checked Then setStateOutDigitalChannel(TOutRole.ShutterOpenClose, CheckState.Unchecked)
+            If value = CheckState.Unchecked Then setStateOutDigitalChannel(TOutRole.ShutterOpenClose, CheckState.Checked)
 
         End Set
 
@@ -962,7 +963,7 @@ Public Class MiveViaCard
 
     ''' <summary>
     ''' True when power is on and direction is off. The setter switches only the direction
-    ''' relay.
+    ''' relay, off for Checked and on for Unchecked.
     ''' </summary>
     Public Property RoofClose() As CheckState
         Get
@@ -979,7 +980,8 @@ Public Class MiveViaCard
 
 
         Set(ByVal value As CheckState)
-            setStateOutDigitalChannel(TOutRole.RoofOpenClose, value)
+            If value = CheckState.Checked Then setStateOutDigitalChannel(TOutRole.RoofOpenClose, CheckState.Unchecked)
+            If value = CheckState.Unchecked Then setStateOutDigitalChannel(TOutRole.RoofOpenClose, CheckState.Checked)
 
         End Set
 
@@ -1109,6 +1111,10 @@ Public Class MiveViaCard
     Public Sub CardClearAllDigital()
 
         Card.ClearAllDigital(CardHandler, ErrorNum)
+        Dim I As Integer
+        For I = 1 To 8
+            Out(I) = CheckState.Unchecked
+        Next
 
     End Sub
 
@@ -1116,21 +1122,22 @@ Public Class MiveViaCard
 
 
         ' The driver role is translated through OutRole to the hardware channel number before
-        ' it is sent to the card.
+        ' it is sent to the card; the cached state is kept under the role.
         Card.SetDigitalChannel(CardHandler, OutRoleToOutput(Channel), ErrorNum)
+        Out(Channel) = CheckState.Checked
 
     End Sub
 
     Public Sub CardClearDigitalChannel(ByVal Channel As TOutRole)
 
         Card.ClearDigitalChannel(CardHandler, OutRoleToOutput(Channel), ErrorNum)
+        Out(Channel) = CheckState.Unchecked
 
     End Sub
 
     ''' <summary>
-    ''' The write is skipped when the cached Out already equals state. Out only changes on a
-    ''' CardState_Current refresh, so a stale cache can suppress a needed write. Indeterminate
-    ''' matches neither case and sends nothing.
+    ''' The write is skipped when the cached Out already equals state. Out changes on each write
+    ''' and on a CardState_Current refresh. Indeterminate matches neither case and sends nothing.
     ''' </summary>
     Public Sub setStateOutDigitalChannel(ByVal Channel As TOutRole, ByVal state As CheckState)
 

@@ -70,10 +70,11 @@ Public Module MyRoof
     ''' <summary>
     ''' Switches the power and direction relays of the roof or the shutter. The Vellman card's
     ''' setters switch both relays; the other cards' setters switch one each: RoofOpen and
-    ''' ShutterOpen the power relay, RoofClose and ShutterClose the direction relay.
+    ''' ShutterOpen the power relay, RoofClose and ShutterClose the direction relay (Checked for
+    ''' the close direction).
     ''' </summary>
     Private Sub SwitchRelays(ByVal Roof As Boolean, ByVal Open As Boolean)
-        Dim Direction As CheckState = IIf(Open, CheckState.Checked, CheckState.Unchecked)
+        Dim Direction As CheckState = IIf(Open, CheckState.Unchecked, CheckState.Checked)
         If card.CardType = CardIo.TCardTypes.stVellmanK8055 Then
             If Roof And Open Then card.RoofOpen = CheckState.Checked
             If Roof And Not Open Then card.RoofClose = CheckState.Checked

@@ -43,8 +43,8 @@ Public Class NoCard
     ''' </summary>
     Private mInp(5) As CheckState
     Private mOut(8) As CheckState
-    Private mInputName() As String = DefInputName
-    Private mOutputName() As String = DefOutputName
+    Private mInputName() As String = DefInputName.Clone()
+    Private mOutputName() As String = DefOutputName.Clone()
     Private mInpRole(5) As TInpRole
     Private mOutRole(8) As TOutRole
 
@@ -564,8 +564,9 @@ Public Class NoCard
             Return a
         End Get
         Set(ByVal a As CheckState)
-            If a = CheckState.Checked Then CardSetDigitalChannel(TOutRole.ShutterOpenClose)
-            If a = CheckState.Unchecked Then CardClearDigitalChannel(TOutRole.ShutterOpenClose)
+            ' Checked clears the direction relay, which reads as closing while the power relay is on.
+            If a = CheckState.Checked Then CardClearDigitalChannel(TOutRole.ShutterOpenClose)
+            If a = CheckState.Unchecked Then CardSetDigitalChannel(TOutRole.ShutterOpenClose)
         End Set
     End Property
 
@@ -662,8 +663,9 @@ Public Class NoCard
             Return a
         End Get
         Set(ByVal a As CheckState)
-            If a = CheckState.Checked Then CardSetDigitalChannel(TOutRole.RoofOpenClose)
-            If a = CheckState.Unchecked Then CardClearDigitalChannel(TOutRole.RoofOpenClose)
+            ' Checked clears the direction relay, which reads as closing while the power relay is on.
+            If a = CheckState.Checked Then CardClearDigitalChannel(TOutRole.RoofOpenClose)
+            If a = CheckState.Unchecked Then CardSetDigitalChannel(TOutRole.RoofOpenClose)
         End Set
     End Property
 

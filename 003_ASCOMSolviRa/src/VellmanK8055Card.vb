@@ -65,8 +65,8 @@ Public Class VellmanK8055Card
     Private mInp(5) As CheckState
     Private mOut(8) As CheckState
 
-    Private mInputName() As String = DefInputName
-    Private mOutputName() As String = DefOutputName
+    Private mInputName() As String = DefInputName.Clone()
+    Private mOutputName() As String = DefOutputName.Clone()
     ''' <summary>
     ''' InpRole(i) holds which sensor role input slot i plays, and OutRole(i) holds the card
     ''' channel driven for output role i. RestoreInpOutRolesAndNamesDefaultValue sets both to
@@ -386,8 +386,8 @@ Public Class VellmanK8055Card
     End Sub
 
     ''' <summary>
-    ''' CardInit runs only while CardCounts is still -1, so the card is opened once per instance
-    ''' and later calls reuse the first result. The debounce, clear and counter calls below run
+    ''' CardInit runs only while CardCounts is -1, before the first open and after CardClose, so
+    ''' later calls reuse the first result. The debounce, clear and counter calls below run
     ''' even when no card was found.
     ''' </summary>
     Public Function CardOpen() As Object
@@ -404,11 +404,13 @@ Public Class VellmanK8055Card
         Return CardHandler
     End Function
     ''' <summary>
-    ''' CloseDevice is only called once CardOpen has found a card.
+    ''' CloseDevice is only called once CardOpen has found a card. The count is reset, so the
+    ''' next CardOpen opens the card again.
     ''' </summary>
     Public Sub CardClose()
         If CardHandler > 0 Then
             CloseDevice()
+            CardCounts = -1
         End If
     End Sub
 

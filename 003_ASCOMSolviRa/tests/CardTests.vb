@@ -22,11 +22,16 @@ Public Class CardTests
         Settings.Def_Sensor_Role_Number_1_Scope_At_Park = 1
         Settings.Def_Sensor_Role_Number_4_Roof_Open = 4
         Settings.Def_Sensor_Role_Number_5_Roof_Close = 5
+        Settings.Def_Relays_Role_Number_7_Light_On_Off = 7
+        Settings.Def_Relays_Role_Number_8_Fan_On_Off = 8
         MyRoof.m_scope = Nothing
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Card IsNot Nothing Then Card.CardClose()
+        If Card IsNot Nothing Then
+            Card.CardClearAllDigital()
+            Card.CardClose()
+        End If
         IO.File.Delete(Inputs)
         IO.File.Delete(State)
     End Sub
@@ -77,8 +82,39 @@ Public Class CardTests
         Word = Card.CardState_Current
         Assert.Equal(CheckState.Unchecked, Card.Out(MiveViaCard.TOutRole.LightOnOff))
         Assert.Equal("16", Kept("outputs"))
+        Card.FanOnOff = CheckState.Checked
+        Card.FanOnOff = CheckState.Unchecked
+        Assert.Equal("16", Kept("outputs"))
         Card.CardSetCounterDebounceTime(1, 25)
         Assert.Equal("25", Kept(Debounce))
+    End Sub
+
+    <Theory>
+    <InlineData(CardIo.TCardTypes.stMiveViaUSBCard)>
+    <InlineData(CardIo.TCardTypes.stVellmanK8055)>
+    Public Sub OutputsAreReadByTheirRolesFromSettings(ByVal CardType As CardIo.TCardTypes)
+        Settings.Def_Relays_Role_Number_7_Light_On_Off = 8
+        Settings.Def_Relays_Role_Number_8_Fan_On_Off = 7
+        Open(CardType)
+        Card.LightOnOff = CheckState.Checked
+        Dim Word As Long = Card.CardState_Current
+        Assert.Equal("128", Kept("outputs"))
+        Assert.Equal(CheckState.Checked, Card.Out(MiveViaCard.TOutRole.LightOnOff))
+        Assert.Equal(CheckState.Unchecked, Card.Out(MiveViaCard.TOutRole.FanOnOff))
+    End Sub
+
+    <Theory>
+    <InlineData(CardIo.TCardTypes.stNoCard)>
+    <InlineData(CardIo.TCardTypes.stMiveViaUSBCard)>
+    <InlineData(CardIo.TCardTypes.stVellmanK8055)>
+    Public Sub RestoreGivesTheBuiltInNamesBackAfterTheNamesFromSettings(ByVal CardType As CardIo.TCardTypes)
+        Settings.Def_Relays_Name_3 = "Roof motor"
+        Settings.Def_Sensor_Name_4 = "Roof fully open"
+        Open(CardType)
+        Assert.Equal("Roof motor", Card.OutputName(MiveViaCard.TOutRole.RoofOnOff))
+        Card.RestoreInpOutRolesAndNamesDefaultValue()
+        Assert.Equal("Roof On/Off", Card.OutputName(MiveViaCard.TOutRole.RoofOnOff))
+        Assert.Equal("Roof Open", Card.InputName(MiveViaCard.TInpRole.RoofOpen))
     End Sub
 
     <Theory>
@@ -122,6 +158,31 @@ Public Class CardTests
         Sensors(CardType)
         Assert.Equal(MiveViaCard.TRoofState.RoofUnknown, Card.RoofState)
         Assert.Equal("Roof Error", Card.RoofStateTxt)
+    End Sub
+
+    <Theory>
+    <InlineData(CardIo.TCardTypes.stNoCard)>
+    <InlineData(CardIo.TCardTypes.stMiveViaUSBCard)>
+    Public Sub CloseSettersTurnTheRunningMotorsToClosing(ByVal CardType As CardIo.TCardTypes)
+        Open(CardType)
+        Card.RoofOpen = CheckState.Checked
+        Card.ShutterOpen = CheckState.Checked
+        Card.RoofClose = CheckState.Checked
+        Card.ShutterClose = CheckState.Checked
+        Sensors(CardType)
+        Assert.Equal(MiveViaCard.TRoofState.RoofIsClosing, Card.RoofState)
+        Assert.Equal(MiveViaCard.TShutterState.ShutterIsClosing, Card.ShutterState)
+    End Sub
+
+    <Fact>
+    Public Sub K8055OpensAgainAfterCardClose()
+        Open(CardIo.TCardTypes.stVellmanK8055)
+        Card.CardClose()
+        Assert.False(Card.CardExists)
+        Assert.True(Card.CardOpen() > 0)
+        Card.LightOnOff = CheckState.Checked
+        Assert.Equal("1", Kept("open"))
+        Assert.Equal("64", Kept("outputs"))
     End Sub
 
     <Fact>

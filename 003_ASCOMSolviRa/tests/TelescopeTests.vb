@@ -27,6 +27,8 @@ Public Class TelescopeTests
         Assert.Equal(90, Scope.Dec, 6)
         Assert.True(Scope.Tracking)
         Assert.Equal("OnLine", Scope.TelescopeStatusTxt)
+        MyRoof.card = Nothing
+        Assert.Equal("OnLine", Scope.TelescopeStatusTxt)
     End Sub
 
     <Fact>
