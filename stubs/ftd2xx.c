@@ -6,7 +6,8 @@
  * Digital and analog inputs are read from the file named by MIVEVIA_INPUTS, one "name=value"
  * a line: I1..I4 (input lines, 0 or 1), A1, A2 (analog inputs), C (encoder pulses counted).
  * When MIVEVIA_STATE names a file, the module writes its outputs and settings there after each
- * command, so a person or a test can see them. */
+ * command, so a person or a test can see them. With MIVEVIA_HELD=1, another FTDI device, held by
+ * another program, is listed ahead of the module and does not open. */
 #include <stdint.h>
 #include <stdio.h>
 #include <stdlib.h>
@@ -16,6 +17,7 @@
 #define FT_OK 0
 #define FT_INVALID_HANDLE 1
 #define FT_DEVICE_NOT_FOUND 2
+#define FT_DEVICE_NOT_OPENED 3
 #define FT_INVALID_PARAMETER 6
 #define FT_LIST_NUMBER_ONLY 0x80000000u
 #define FT_LIST_BY_INDEX 0x40000000u
@@ -23,7 +25,7 @@
 #define ANALOG_MAX 1023
 #define FIRMWARE 2 /* DCMClass shows (2 - 1) / 10 + 1 = 1.1 */
 
-static const char serial[] = "DCM00001";
+static const char serial[] = "DCM00001", held_serial[] = "FT000001";
 static uint8_t outputs, relays;
 static int16_t analog_out[2], counter_max = 32767, counter_min = -32768;
 static int32_t counter, counter_pulses_at_reset, rotation;
@@ -32,6 +34,12 @@ static uint8_t rx[16];
 static uint32_t rx_len;
 
 static int input(const char *name) { return input_value("MIVEVIA_INPUTS", name); }
+
+static uint32_t held(void)
+{
+    const char *h = getenv("MIVEVIA_HELD");
+    return h && strcmp(h, "1") == 0;
+}
 
 static int16_t clamp(int32_t v)
 {
@@ -159,13 +167,13 @@ static void save_state(void)
 uint32_t FT_ListDevices(void *arg1, void *arg2, uint32_t flags)
 {
     if (flags & FT_LIST_NUMBER_ONLY) {
-        *(uint32_t *)arg1 = 1;
+        *(uint32_t *)arg1 = 1 + held();
         return FT_OK;
     }
     if (flags & FT_LIST_BY_INDEX) {
-        if ((uint32_t)(uintptr_t)arg1 != 0)
+        if ((uint32_t)(uintptr_t)arg1 >= 1 + held())
             return FT_DEVICE_NOT_FOUND;
-        strcpy((char *)arg2, serial);
+        strcpy((char *)arg2, (uint32_t)(uintptr_t)arg1 < held() ? held_serial : serial);
         return FT_OK;
     }
     return FT_INVALID_PARAMETER;
@@ -174,6 +182,8 @@ uint32_t FT_ListDevices(void *arg1, void *arg2, uint32_t flags)
 uint32_t FT_OpenEx(void *serial_number, uint32_t flags, uint32_t *handle)
 {
     (void)flags;
+    if (serial_number && held() && strcmp((const char *)serial_number, held_serial) == 0)
+        return FT_DEVICE_NOT_OPENED;
     if (!serial_number || strcmp((const char *)serial_number, serial) != 0)
         return FT_DEVICE_NOT_FOUND;
     *handle = HANDLE;

@@ -470,10 +470,10 @@ namespace DCMlib
                                     FT_Close(FTHandle);
                                 }
                                 else
-                                    break;
+                                    continue;
                             }
                             else
-                                break;
+                                continue;
                         }
                     }
 
@@ -700,7 +700,7 @@ namespace DCMlib
             if (Error != FT_OK)
                 WriteToLog("ReadDigitalChannel: Wystąpił błąd numer: " + Error);
 
-            return true;
+            return Error == FT_OK;
         }
 
         // 14. Odczyt stanu wszystkich bitów portu cyfrowego

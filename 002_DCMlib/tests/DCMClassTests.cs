@@ -155,6 +155,22 @@ public class DCMClassTests : IDisposable
     }
 
     [Fact]
+    public void AModuleListedAfterADeviceThatDoesNotOpenIsFound()
+    {
+        Environment.SetEnvironmentVariable("MIVEVIA_HELD", "1");
+        try
+        {
+            byte[][] devices = null;
+            Assert.Equal(1, dcm.FindDevices(ref devices, ref error));
+            Assert.Equal("DCM00001", System.Text.Encoding.ASCII.GetString(devices[0]).TrimEnd('\0'));
+        }
+        finally
+        {
+            Environment.SetEnvironmentVariable("MIVEVIA_HELD", null);
+        }
+    }
+
+    [Fact]
     public void AFailedOpenReturnsMinusOneAndTheError()
     {
         byte[] unknown = System.Text.Encoding.ASCII.GetBytes("NOSUCH\0");
