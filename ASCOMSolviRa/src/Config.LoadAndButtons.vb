@@ -1,6 +1,6 @@
 Imports System.Globalization.CultureInfo
 Imports System
-Imports TypeLibrary
+Imports TheSky6Library
 
 Partial Public Class Config
 	Inherits System.Windows.Forms.Form

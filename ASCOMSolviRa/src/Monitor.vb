@@ -3,7 +3,7 @@ Imports System.Threading.Thread
 Imports System.Runtime.InteropServices
 Imports System.Security.AccessControl
 Imports System.IO.Ports
-Imports ASCOM.DCMlib
+Imports DCMlib
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Monitor
