@@ -139,9 +139,7 @@ Public Class CardIo
     ''' </summary>
     Public Function CardOpen()
         ' Connect to the card
-        Dim ret = Card.CardOpen()
-
-        Return ret
+        Return Card.CardOpen()
     End Function
 
     Public Sub CardClose()

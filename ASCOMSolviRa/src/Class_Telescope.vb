@@ -181,7 +181,7 @@ Public Class Class_Telescope
                 Case "ASCOM"
                     Scope.Tracking = value
                 Case "TheSky6"
-                    Dim tracking1, trackingrate1, raTrackingRate, decTrackingRate As Long
+                    Dim tracking1 As Long
                     If value Then
                         tracking1 = 1
                     Else
@@ -415,7 +415,7 @@ errorX:
                     End If
                 Case "Telescop Alt Az"
                     If ScopeConnected Then
-                        Dim AltTxt, AzTxt, Tel_AtPark_Alt, Tel_AtPark_Az As String
+                        Dim AltTxt, AzTxt As String
                         ' Compares the live Alt and Az readings, not the ScopeAlt and ScopeAz
                         ' arguments. The mount counts as parked only when both round to the same
                         ' text as the defined park position.

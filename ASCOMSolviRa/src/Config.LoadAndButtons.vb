@@ -30,10 +30,9 @@ Partial Public Class Config
         ' When no card type is set, the card is selected as stNoCard and opened before settings
         ' load and before CardName is read below.
         If (MyRoof.card.CardType = CardIo.TCardTypes.stNoCard) Then
-            Dim sret
             ' select the card
             MyRoof.card.Card_Select(CardIo.TCardTypes.stNoCard)
-            sret = MyRoof.card.CardOpen
+            MyRoof.card.CardOpen()
         End If
 
         ' Settings must load before the shutter check below reads Def_UseShutter, and before the

@@ -143,7 +143,7 @@ Partial Public Class Monitor
     Private Sub UpdateMonitor()
         Label_Status_Telescop.Text = MyRoof.GetTelescopeStatusTxt()
         Label_Status_Observatory.Text = MyRoof.GetObservatoryStatus()
-        Label_Status_Camera.Text = CStr(GetCCDCameraStatus())
+        Label_Status_Camera.Text = GetCCDCameraStatus()
         Label_ObjectName.Text = MyRoof.getTheSkyObjectName()
         Label_ObjRa.Text = MyRoof.getTheSkyObjectRa()
         Label_ObjDec.Text = MyRoof.getTheSkyObjectDec()

@@ -193,21 +193,18 @@ Public Class NoCard
     End Property
 
     Private Function OutRoleToOutput(ByVal i As TOutRole) As TOutRole
-        Dim t As TOutRole = OutRole(i)
-        Return t
+        Return OutRole(i)
     End Function
 
     Private ReadOnly Property Inp1() As CheckState 'Dec 2013
         Get
-            Dim t As CheckState = Inp(TInpRole.TelescopeAtPark) '-- Changed to function call
-            Return t
+            Return Inp(TInpRole.TelescopeAtPark) '-- Changed to function call
         End Get
     End Property
 
     Private ReadOnly Property Inp2() As CheckState
         Get
-            Dim t As CheckState = Inp(TInpRole.ShutterOpen)
-            Return t
+            Return Inp(TInpRole.ShutterOpen)
         End Get
     End Property
 
@@ -227,71 +224,61 @@ Public Class NoCard
 
     Private ReadOnly Property Inp4() As CheckState
         Get
-            Dim t As CheckState = Inp(TInpRole.RoofOpen)
-            Return t
+            Return Inp(TInpRole.RoofOpen)
         End Get
     End Property
 
     Private ReadOnly Property Inp5() As CheckState
         Get
-            Dim t As CheckState = Inp(TInpRole.RoofClose)
-            Return t
+            Return Inp(TInpRole.RoofClose)
         End Get
     End Property
 
     Private ReadOnly Property Out1() As CheckState
         Get
-            Dim t As CheckState = Out(TOutRole.ShutterOnOff)
-            Return t
+            Return Out(TOutRole.ShutterOnOff)
         End Get
     End Property
 
     Private ReadOnly Property Out2() As CheckState
         Get
-            Dim t As CheckState = Out(TOutRole.ShutterOpenClose)
-            Return t
+            Return Out(TOutRole.ShutterOpenClose)
         End Get
     End Property
 
     Private ReadOnly Property Out3() As CheckState
         Get
-            Dim t As CheckState = Out(TOutRole.RoofOnOff)
-            Return t
+            Return Out(TOutRole.RoofOnOff)
         End Get
     End Property
 
     Private ReadOnly Property Out4() As CheckState
         Get
-            Dim t As CheckState = Out(TOutRole.RoofOpenClose)
-            Return t
+            Return Out(TOutRole.RoofOpenClose)
         End Get
     End Property
 
     Private ReadOnly Property Out5() As CheckState 'Dec 2013
         Get
-            Dim t As CheckState = Out(TOutRole.TelescopeOnOff)
-            Return t
+            Return Out(TOutRole.TelescopeOnOff)
         End Get
     End Property
 
     Private ReadOnly Property Out6() As CheckState
         Get
-            Dim t As CheckState = Out(TOutRole.CCDOnOff)
-            Return t
+            Return Out(TOutRole.CCDOnOff)
         End Get
     End Property
 
     Private ReadOnly Property Out7() As CheckState
         Get
-            Dim t As CheckState = Out(TOutRole.LightOnOff)
-            Return t
+            Return Out(TOutRole.LightOnOff)
         End Get
     End Property
 
     Private ReadOnly Property Out8() As CheckState
         Get
-            Dim t As CheckState = Out(TOutRole.FanOnOff)
-            Return t
+            Return Out(TOutRole.FanOnOff)
         End Get
     End Property
 
@@ -356,8 +343,7 @@ Public Class NoCard
 
     Public ReadOnly Property CardName()
         Get
-            Dim Temp = "no Card"
-            Return Temp
+            Return "no Card"
         End Get
     End Property
 

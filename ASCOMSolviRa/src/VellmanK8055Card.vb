@@ -101,24 +101,24 @@ Public Class VellmanK8055Card
     Private Sub GetOutRoleFromDefSettings()
         ' Each setting number becomes the card channel used for that role by
         ' CardSetDigitalChannel and CardClearDigitalChannel.
-        OutRole(TOutRole.ShutterOnOff) = CType(My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off, TOutRole)
-        OutRole(TOutRole.ShutterOpenClose) = CType(My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close, TOutRole)
-        OutRole(TOutRole.RoofOnOff) = CType(My.Settings.Def_Relays_Role_Number_3_Roof_On_Off, TOutRole)
-        OutRole(TOutRole.RoofOpenClose) = CType(My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close, TOutRole)
-        OutRole(TOutRole.TelescopeOnOff) = CType(My.Settings.Def_Relays_Role_Number_5_Scope_On_Off, TOutRole)
-        OutRole(TOutRole.CCDOnOff) = CType(My.Settings.Def_Relays_Role_Number_6_CCD_On_Off, TOutRole)
-        OutRole(TOutRole.LightOnOff) = CType(My.Settings.Def_Relays_Role_Number_7_Light_On_Off, TOutRole)
-        OutRole(TOutRole.FanOnOff) = CType(My.Settings.Def_Relays_Role_Number_8_Fan_On_Off, TOutRole)
+        OutRole(TOutRole.ShutterOnOff) = My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off
+        OutRole(TOutRole.ShutterOpenClose) = My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close
+        OutRole(TOutRole.RoofOnOff) = My.Settings.Def_Relays_Role_Number_3_Roof_On_Off
+        OutRole(TOutRole.RoofOpenClose) = My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close
+        OutRole(TOutRole.TelescopeOnOff) = My.Settings.Def_Relays_Role_Number_5_Scope_On_Off
+        OutRole(TOutRole.CCDOnOff) = My.Settings.Def_Relays_Role_Number_6_CCD_On_Off
+        OutRole(TOutRole.LightOnOff) = My.Settings.Def_Relays_Role_Number_7_Light_On_Off
+        OutRole(TOutRole.FanOnOff) = My.Settings.Def_Relays_Role_Number_8_Fan_On_Off
     End Sub
 
     Private Sub GetInputRoleFromDefSettings()
         ' Each setting number is the sensor role the slot reads, which decides which of card
         ' bits 0 to 4 GetInput picks.
-        InpRole(TInpRole.TelescopeAtPark) = CType(My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park, TInpRole)
-        InpRole(TInpRole.ShutterOpen) = CType(My.Settings.Def_Sensor_Role_Number_2_Shutter_Open, TInpRole)
-        InpRole(TInpRole.ShutterClose) = CType(My.Settings.Def_Sensor_Role_Number_3_Shutter_Close, TInpRole)
-        InpRole(TInpRole.RoofOpen) = CType(My.Settings.Def_Sensor_Role_Number_4_Roof_Open, TInpRole)
-        InpRole(TInpRole.RoofClose) = CType(My.Settings.Def_Sensor_Role_Number_5_Roof_Close, TInpRole)
+        InpRole(TInpRole.TelescopeAtPark) = My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park
+        InpRole(TInpRole.ShutterOpen) = My.Settings.Def_Sensor_Role_Number_2_Shutter_Open
+        InpRole(TInpRole.ShutterClose) = My.Settings.Def_Sensor_Role_Number_3_Shutter_Close
+        InpRole(TInpRole.RoofOpen) = My.Settings.Def_Sensor_Role_Number_4_Roof_Open
+        InpRole(TInpRole.RoofClose) = My.Settings.Def_Sensor_Role_Number_5_Roof_Close
     End Sub
 
     ''' <summary>
@@ -128,10 +128,10 @@ Public Class VellmanK8055Card
     Private Function CardInit()
         Dim I As Integer
         For I = 1 To 5
-            Inp(CType(I, TInpRole)) = CType(0, CheckState)
+            Inp(I) = CheckState.Unchecked
         Next I
         For I = 1 To 8
-            Out(CType(I, TOutRole)) = CType(0, CheckState)
+            Out(I) = CheckState.Unchecked
         Next I
         GetInputRoleFromDefSettings()
         GetOutRoleFromDefSettings()
@@ -183,118 +183,90 @@ Public Class VellmanK8055Card
     ''' Converts a role to the card channel number through the OutRole table.
     ''' </summary>
     Private Function OutRoleToOutput(ByVal i As TOutRole) As TOutRole
-        Dim s As TOutRole
-        s = OutRole(i)
-        Return s
+        Return OutRole(i)
     End Function
 
     Private ReadOnly Property Inp1() As CheckState
         Get
-            Dim s As CheckState
-            s = VellmanK8055Card.getBit(CardState, 0)
-            Return s
+            Return getBit(CardState, 0)
         End Get
     End Property
 
     Private ReadOnly Property Inp2() As CheckState
         Get
-            Dim s As CheckState
-            s = VellmanK8055Card.getBit(CardState, 1)
-            Return s
+            Return getBit(CardState, 1)
         End Get
     End Property
 
 
     Private ReadOnly Property Inp3() As CheckState
         Get
-            Dim s As CheckState
-            s = VellmanK8055Card.getBit(CardState, 2)
-            Return s
+            Return getBit(CardState, 2)
         End Get
     End Property
 
     Private ReadOnly Property Inp4() As CheckState
         Get
-            Dim s As CheckState
-            s = VellmanK8055Card.getBit(CardState, 3)
-            Return s
+            Return getBit(CardState, 3)
         End Get
     End Property
 
     Private ReadOnly Property Inp5() As CheckState
         Get
-            Dim s As CheckState
-            s = VellmanK8055Card.getBit(CardState, 4)
-            Return s
+            Return getBit(CardState, 4)
         End Get
     End Property
 
 
     Private ReadOnly Property Out1() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.ShutterOnOff)
-            Return s
+            Return Out(TOutRole.ShutterOnOff)
         End Get
     End Property
 
     Private ReadOnly Property Out2() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.ShutterOpenClose)
-            Return s
+            Return Out(TOutRole.ShutterOpenClose)
         End Get
     End Property
 
     Private ReadOnly Property Out3() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.RoofOnOff)
-            Return s
+            Return Out(TOutRole.RoofOnOff)
         End Get
     End Property
 
 
     Private ReadOnly Property Out4() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.RoofOpenClose)
-            Return s
+            Return Out(TOutRole.RoofOpenClose)
         End Get
     End Property
 
     Private ReadOnly Property Out5() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.TelescopeOnOff)
-            Return s
+            Return Out(TOutRole.TelescopeOnOff)
         End Get
     End Property
 
 
     Private ReadOnly Property Out6() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.CCDOnOff)
-            Return s
+            Return Out(TOutRole.CCDOnOff)
         End Get
     End Property
 
 
     Private ReadOnly Property Out7() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.LightOnOff)
-            Return s
+            Return Out(TOutRole.LightOnOff)
         End Get
     End Property
 
 
     Private ReadOnly Property Out8() As CheckState
         Get
-            Dim s As CheckState
-            s = Out(TOutRole.FanOnOff)
-            Return s
+            Return Out(TOutRole.FanOnOff)
         End Get
     End Property
 
@@ -355,8 +327,7 @@ Public Class VellmanK8055Card
 
     Public ReadOnly Property CardName() As Object
         Get
-            Dim s As Object = "Vellman K8055 Card"
-            Return s
+            Return "Vellman K8055 Card"
         End Get
     End Property
 
@@ -375,12 +346,12 @@ Public Class VellmanK8055Card
         Dim I As Integer
 
         For I = 1 To 5
-            InputName(CType(I, TInpRole)) = DefInputName(I)
-            InpRole(CType(I, TInpRole)) = CType(I, TInpRole)
+            InputName(I) = DefInputName(I)
+            InpRole(I) = I
         Next I
         For I = 1 To 8
-            OutputName(CType(I, TOutRole)) = DefOutputName(I)
-            OutRole(CType(I, TOutRole)) = CType(I, TOutRole)
+            OutputName(I) = DefOutputName(I)
+            OutRole(I) = I
         Next I
 
     End Sub
@@ -424,13 +395,12 @@ Public Class VellmanK8055Card
     ''' </summary>
     Public ReadOnly Property CardStateTxt() As String
         Get
-            Dim s As String = "Vellman K8055 Card Error"
             Select Case CardHandler
                 Case 1, 2, 3, 4 : Return "Vellman K8055 Card is connected"
                 Case 0 : Return "Vellman K8055 Card not found"
                 Case -1 : Return "Vellman K8055 Card EXE not found"
             End Select
-            Return s
+            Return "Vellman K8055 Card Error"
         End Get
     End Property
     ''' <summary>
@@ -521,7 +491,7 @@ Public Class VellmanK8055Card
                 ' The input roles read bits 0 to 4 of this value through Inp1 to Inp5.
                 Dim j As Integer = ReadAllDigital
                 For i = 1 To 8
-                    If Out(CType(i, TOutRole)) = CheckState.Checked Then
+                    If Out(i) = CheckState.Checked Then
                         ' Output flags are packed above the inputs. Role i adds 2^(i+5), so
                         ' role 1 lands on bit 6 and role 8 on bit 13, and bit 5 is never added
                         ' here. For example, inputs 1 and 3 on (5) with role 2 checked gives 5
@@ -536,13 +506,13 @@ Public Class VellmanK8055Card
                 ' store the value it has handled, or the refresh runs on every read.
                 If CardStateOld <> CardState Then
                     For i = 1 To 8
-                        Out(CType(i, TOutRole)) = GetOutput(CType(i, TOutRole))
+                        Out(i) = GetOutput(i)
                     Next
                     For i = 1 To 5
                         ' Each input slot takes the card bit chosen by its configured role:
                         ' role 1 reads bit 0 and role 5 reads bit 4. Changing roles in
                         ' settings therefore rewires sensors without touching the code.
-                        Inp(CType(i, TInpRole)) = GetInput(CType(i, TInpRole))
+                        Inp(i) = GetInput(i)
                     Next
                 End If
                 CardStateCurrent = CardState
@@ -924,8 +894,7 @@ Public Class VellmanK8055Card
         ClearAllDigital()
         Dim I As Integer
         For I = 1 To 8
-            ' False converts to CheckState 0, which is Unchecked.
-            Out(CType(I, TOutRole)) = False
+            Out(I) = CheckState.Unchecked
         Next I
     End Sub
 
@@ -970,9 +939,7 @@ Public Class VellmanK8055Card
     ''' Counters 1 and 2 are the ones CardOpen resets and sets the debounce time for.
     ''' </summary>
     Public Function CardReadCounter(ByVal CounterNr As Integer) As Integer
-        Dim I As Integer
-        I = ReadCounter(CounterNr)
-        Return I
+        Return ReadCounter(CounterNr)
     End Function
 
 End Class

@@ -276,7 +276,7 @@ namespace DCMlib
                     // Próba [+1] odczytu
                     do
                     {
-                        Error = FT_Read((uint)FTHandle, FTBuffer, Rx, ref Temp);
+                        Error = FT_Read(FTHandle, FTBuffer, Rx, ref Temp);
                         --i;
                     } while ((Error == FT_OK) && (Rx != Temp) && (i > 0));
                 }
@@ -324,7 +324,7 @@ namespace DCMlib
 
             fixed (byte* FTBuffer = cbuf)
             {
-                ClearQueue((uint)FTHandle);
+                ClearQueue(FTHandle);
 
                 int i = CIterationI;
                 // Próba [+1] transmisji
@@ -786,9 +786,9 @@ namespace DCMlib
                     if (Error == FT_OK)
                     {
                         Data1 = (short)(cbuf[1] << 8);
-                        Data1 += (short)cbuf[0];
+                        Data1 += cbuf[0];
                         Data2 = (short)(cbuf[3] << 8);
-                        Data2 += (short)cbuf[2];
+                        Data2 += cbuf[2];
                     }
                 }
                 --i;
