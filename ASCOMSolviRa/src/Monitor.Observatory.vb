@@ -74,12 +74,12 @@ Partial Public Class Monitor
 
         MonitorOnOff()
         ' Start the timer if needed
-        MonitorTimer.Interval = (&H3E8 * My.Settings.MonitorInterval) ' interval en milliseconde
+        MonitorTimer.Interval = (1000 * My.Settings.MonitorInterval) ' interval en milliseconde
         MonitorTimer.Enabled = My.Settings.MonitorOnOff ' Permet le control de l'IHM
 
         FtpOnOff()
         ' Start the timer if needed
-        FtpTimer.Interval = (&H3E8 * My.Settings.FtpInterval) ' interval en milliseconde
+        FtpTimer.Interval = (1000 * My.Settings.FtpInterval) ' interval en milliseconde
         FtpTimer.Enabled = My.Settings.FtpOnOff ' Permet le control de l'IHM
 
         ApdateLabelLog("Start-" & Now)
@@ -458,23 +458,23 @@ Partial Public Class Monitor
     Private Sub MinMaxInterface()
         Dim FullSizeNewSize As New Size ' initialise la varible pour le redimensionnement de l'IHM
 
-        ' The sizes are 679x410 full, 217x410 narrow and 217x192 short. Any other value leaves
+        ' The sizes are 681x410 full, 217x410 narrow and 217x192 short. Any other value leaves
         ' FullSizeNewSize empty, and that empty size is applied.
         Select Case FormSizeState
             Case 1 ' formulaire complet
 
-                FullSizeNewSize.Height = &H19A ' Value 410
-                FullSizeNewSize.Width = &H2A9 ' Value 679
+                FullSizeNewSize.Height = 410
+                FullSizeNewSize.Width = 681
                 ButtonMinMaxInterface.BackgroundImage = My.Resources.Resources.ArrowLeft
                 Me.Size = FullSizeNewSize
             Case 2 ' reduit le formulaire en largeur
 
-                FullSizeNewSize.Height = &H19A ' Value 410
-                FullSizeNewSize.Width = &HD9 ' Value 217
+                FullSizeNewSize.Height = 410
+                FullSizeNewSize.Width = 217
                 ButtonMinMaxInterface.BackgroundImage = My.Resources.Resources.ArrowLeft
             Case 3 ' reduit le formulaire en hauteur
-                FullSizeNewSize.Height = &HC0 ' Value 192
-                FullSizeNewSize.Width = &HD9 ' Value 217
+                FullSizeNewSize.Height = 192
+                FullSizeNewSize.Width = 217
                 ButtonMinMaxInterface.BackgroundImage = My.Resources.Resources.ArrowRight
 
         End Select
