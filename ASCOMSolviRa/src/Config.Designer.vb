@@ -39,21 +39,21 @@ Partial Class Config
         Me.Def_Relays_Name_3 = New System.Windows.Forms.TextBox
         Me.Label26 = New System.Windows.Forms.Label
         Me.GroupBox_RelaysRole = New System.Windows.Forms.GroupBox
-        Me.Def_Relays_Role_Number_8_Free_2 = New System.Windows.Forms.TextBox
+        Me.Def_Relays_Role_Number_8_Fan_On_Off = New System.Windows.Forms.TextBox
         Me.Label30 = New System.Windows.Forms.Label
-        Me.Def_Relays_Role_Number_7_Free_1 = New System.Windows.Forms.TextBox
+        Me.Def_Relays_Role_Number_7_Light_On_Off = New System.Windows.Forms.TextBox
         Me.Label31 = New System.Windows.Forms.Label
         Me.Def_Relays_Role_Number_6_CCD_On_Off = New System.Windows.Forms.TextBox
         Me.Label32 = New System.Windows.Forms.Label
-        Me.Def_Relays_Role_Number_2_Cw_CCw = New System.Windows.Forms.TextBox
-        Me.Def_Relays_Role_Number_1_Rotation_On_Off = New System.Windows.Forms.TextBox
+        Me.Def_Relays_Role_Number_2_Shutter_Open_Close = New System.Windows.Forms.TextBox
+        Me.Def_Relays_Role_Number_1_Shutter_On_Off = New System.Windows.Forms.TextBox
         Me.Label33 = New System.Windows.Forms.Label
         Me.Label34 = New System.Windows.Forms.Label
         Me.Def_Relays_Role_Number_5_Scope_On_Off = New System.Windows.Forms.TextBox
         Me.Label35 = New System.Windows.Forms.Label
-        Me.Def_Relays_Role_Number_4_Shutter_Up_Down = New System.Windows.Forms.TextBox
+        Me.Def_Relays_Role_Number_4_Roof_Open_Close = New System.Windows.Forms.TextBox
         Me.Label36 = New System.Windows.Forms.Label
-        Me.Def_Relays_Role_Number_3_Shutter_On_Off = New System.Windows.Forms.TextBox
+        Me.Def_Relays_Role_Number_3_Roof_On_Off = New System.Windows.Forms.TextBox
         Me.Label37 = New System.Windows.Forms.Label
         Me.ButtonSaveSettings = New System.Windows.Forms.Button
         Me.Button_RestoreDefault = New System.Windows.Forms.Button
@@ -114,15 +114,15 @@ Partial Class Config
         Me.TabPage2 = New System.Windows.Forms.TabPage
         Me.TabPage3 = New System.Windows.Forms.TabPage
         Me.GroupBox_SensorsRole = New System.Windows.Forms.GroupBox
-        Me.Def_Sensor_Role_Number_2_Rotate_CCW = New System.Windows.Forms.TextBox
-        Me.Def_Sensor_Role_Number_1_Az_Counter = New System.Windows.Forms.TextBox
+        Me.Def_Sensor_Role_Number_2_Shutter_Open = New System.Windows.Forms.TextBox
+        Me.Def_Sensor_Role_Number_1_Scope_At_Park = New System.Windows.Forms.TextBox
         Me.Label59 = New System.Windows.Forms.Label
         Me.Label60 = New System.Windows.Forms.Label
-        Me.Def_Sensor_Role_Number_5_Shutter_Off = New System.Windows.Forms.TextBox
+        Me.Def_Sensor_Role_Number_5_Roof_Close = New System.Windows.Forms.TextBox
         Me.Label61 = New System.Windows.Forms.Label
-        Me.Def_Sensor_Role_Number_4_Shutter_On = New System.Windows.Forms.TextBox
+        Me.Def_Sensor_Role_Number_4_Roof_Open = New System.Windows.Forms.TextBox
         Me.Label62 = New System.Windows.Forms.Label
-        Me.Def_Sensor_Role_Number_3_Home = New System.Windows.Forms.TextBox
+        Me.Def_Sensor_Role_Number_3_Shutter_Close = New System.Windows.Forms.TextBox
         Me.Label63 = New System.Windows.Forms.Label
         Me.TabPage5 = New System.Windows.Forms.TabPage
         Me.GroupBox11 = New System.Windows.Forms.GroupBox
@@ -495,21 +495,21 @@ Partial Class Config
         '
         'GroupBox_RelaysRole
         '
-        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_8_Free_2)
+        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_8_Fan_On_Off)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label30)
-        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_7_Free_1)
+        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_7_Light_On_Off)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label31)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_6_CCD_On_Off)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label32)
-        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_2_Cw_CCw)
-        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_1_Rotation_On_Off)
+        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_2_Shutter_Open_Close)
+        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_1_Shutter_On_Off)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label33)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label34)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_5_Scope_On_Off)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label35)
-        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_4_Shutter_Up_Down)
+        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_4_Roof_Open_Close)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label36)
-        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_3_Shutter_On_Off)
+        Me.GroupBox_RelaysRole.Controls.Add(Me.Def_Relays_Role_Number_3_Roof_On_Off)
         Me.GroupBox_RelaysRole.Controls.Add(Me.Label37)
         Me.HelpProvider1.SetHelpKeyword(Me.GroupBox_RelaysRole, "460")
         Me.HelpProvider1.SetHelpNavigator(Me.GroupBox_RelaysRole, System.Windows.Forms.HelpNavigator.TopicId)
@@ -521,13 +521,13 @@ Partial Class Config
         Me.GroupBox_RelaysRole.TabStop = False
         Me.GroupBox_RelaysRole.Text = "Role for Relays Number"
         '
-        'Def_Relays_Role_Number_8_Free_2
+        'Def_Relays_Role_Number_8_Fan_On_Off
         '
-        Me.Def_Relays_Role_Number_8_Free_2.Location = New System.Drawing.Point(113, 201)
-        Me.Def_Relays_Role_Number_8_Free_2.Name = "Def_Relays_Role_Number_8_Free_2"
-        Me.Def_Relays_Role_Number_8_Free_2.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Relays_Role_Number_8_Free_2.TabIndex = 6
-        Me.Def_Relays_Role_Number_8_Free_2.Text = "8"
+        Me.Def_Relays_Role_Number_8_Fan_On_Off.Location = New System.Drawing.Point(113, 201)
+        Me.Def_Relays_Role_Number_8_Fan_On_Off.Name = "Def_Relays_Role_Number_8_Fan_On_Off"
+        Me.Def_Relays_Role_Number_8_Fan_On_Off.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Relays_Role_Number_8_Fan_On_Off.TabIndex = 6
+        Me.Def_Relays_Role_Number_8_Fan_On_Off.Text = "8"
         '
         'Label30
         '
@@ -538,13 +538,13 @@ Partial Class Config
         Me.Label30.TabIndex = 7
         Me.Label30.Text = "Fan On/Off"
         '
-        'Def_Relays_Role_Number_7_Free_1
+        'Def_Relays_Role_Number_7_Light_On_Off
         '
-        Me.Def_Relays_Role_Number_7_Free_1.Location = New System.Drawing.Point(113, 175)
-        Me.Def_Relays_Role_Number_7_Free_1.Name = "Def_Relays_Role_Number_7_Free_1"
-        Me.Def_Relays_Role_Number_7_Free_1.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Relays_Role_Number_7_Free_1.TabIndex = 6
-        Me.Def_Relays_Role_Number_7_Free_1.Text = "7"
+        Me.Def_Relays_Role_Number_7_Light_On_Off.Location = New System.Drawing.Point(113, 175)
+        Me.Def_Relays_Role_Number_7_Light_On_Off.Name = "Def_Relays_Role_Number_7_Light_On_Off"
+        Me.Def_Relays_Role_Number_7_Light_On_Off.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Relays_Role_Number_7_Light_On_Off.TabIndex = 6
+        Me.Def_Relays_Role_Number_7_Light_On_Off.Text = "7"
         '
         'Label31
         '
@@ -572,21 +572,21 @@ Partial Class Config
         Me.Label32.TabIndex = 7
         Me.Label32.Text = "CCD On/Off"
         '
-        'Def_Relays_Role_Number_2_Cw_CCw
+        'Def_Relays_Role_Number_2_Shutter_Open_Close
         '
-        Me.Def_Relays_Role_Number_2_Cw_CCw.Location = New System.Drawing.Point(113, 45)
-        Me.Def_Relays_Role_Number_2_Cw_CCw.Name = "Def_Relays_Role_Number_2_Cw_CCw"
-        Me.Def_Relays_Role_Number_2_Cw_CCw.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Relays_Role_Number_2_Cw_CCw.TabIndex = 1
-        Me.Def_Relays_Role_Number_2_Cw_CCw.Text = "2"
+        Me.Def_Relays_Role_Number_2_Shutter_Open_Close.Location = New System.Drawing.Point(113, 45)
+        Me.Def_Relays_Role_Number_2_Shutter_Open_Close.Name = "Def_Relays_Role_Number_2_Shutter_Open_Close"
+        Me.Def_Relays_Role_Number_2_Shutter_Open_Close.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Relays_Role_Number_2_Shutter_Open_Close.TabIndex = 1
+        Me.Def_Relays_Role_Number_2_Shutter_Open_Close.Text = "2"
         '
-        'Def_Relays_Role_Number_1_Rotation_On_Off
+        'Def_Relays_Role_Number_1_Shutter_On_Off
         '
-        Me.Def_Relays_Role_Number_1_Rotation_On_Off.Location = New System.Drawing.Point(113, 19)
-        Me.Def_Relays_Role_Number_1_Rotation_On_Off.Name = "Def_Relays_Role_Number_1_Rotation_On_Off"
-        Me.Def_Relays_Role_Number_1_Rotation_On_Off.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Relays_Role_Number_1_Rotation_On_Off.TabIndex = 0
-        Me.Def_Relays_Role_Number_1_Rotation_On_Off.Text = "1"
+        Me.Def_Relays_Role_Number_1_Shutter_On_Off.Location = New System.Drawing.Point(113, 19)
+        Me.Def_Relays_Role_Number_1_Shutter_On_Off.Name = "Def_Relays_Role_Number_1_Shutter_On_Off"
+        Me.Def_Relays_Role_Number_1_Shutter_On_Off.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Relays_Role_Number_1_Shutter_On_Off.TabIndex = 0
+        Me.Def_Relays_Role_Number_1_Shutter_On_Off.Text = "1"
         '
         'Label33
         '
@@ -623,13 +623,13 @@ Partial Class Config
         Me.Label35.TabIndex = 5
         Me.Label35.Text = "Teleskop On/Off"
         '
-        'Def_Relays_Role_Number_4_Shutter_Up_Down
+        'Def_Relays_Role_Number_4_Roof_Open_Close
         '
-        Me.Def_Relays_Role_Number_4_Shutter_Up_Down.Location = New System.Drawing.Point(113, 97)
-        Me.Def_Relays_Role_Number_4_Shutter_Up_Down.Name = "Def_Relays_Role_Number_4_Shutter_Up_Down"
-        Me.Def_Relays_Role_Number_4_Shutter_Up_Down.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Relays_Role_Number_4_Shutter_Up_Down.TabIndex = 4
-        Me.Def_Relays_Role_Number_4_Shutter_Up_Down.Text = "4"
+        Me.Def_Relays_Role_Number_4_Roof_Open_Close.Location = New System.Drawing.Point(113, 97)
+        Me.Def_Relays_Role_Number_4_Roof_Open_Close.Name = "Def_Relays_Role_Number_4_Roof_Open_Close"
+        Me.Def_Relays_Role_Number_4_Roof_Open_Close.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Relays_Role_Number_4_Roof_Open_Close.TabIndex = 4
+        Me.Def_Relays_Role_Number_4_Roof_Open_Close.Text = "4"
         '
         'Label36
         '
@@ -640,13 +640,13 @@ Partial Class Config
         Me.Label36.TabIndex = 5
         Me.Label36.Text = "Roof Open/Close"
         '
-        'Def_Relays_Role_Number_3_Shutter_On_Off
+        'Def_Relays_Role_Number_3_Roof_On_Off
         '
-        Me.Def_Relays_Role_Number_3_Shutter_On_Off.Location = New System.Drawing.Point(113, 71)
-        Me.Def_Relays_Role_Number_3_Shutter_On_Off.Name = "Def_Relays_Role_Number_3_Shutter_On_Off"
-        Me.Def_Relays_Role_Number_3_Shutter_On_Off.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Relays_Role_Number_3_Shutter_On_Off.TabIndex = 4
-        Me.Def_Relays_Role_Number_3_Shutter_On_Off.Text = "3"
+        Me.Def_Relays_Role_Number_3_Roof_On_Off.Location = New System.Drawing.Point(113, 71)
+        Me.Def_Relays_Role_Number_3_Roof_On_Off.Name = "Def_Relays_Role_Number_3_Roof_On_Off"
+        Me.Def_Relays_Role_Number_3_Roof_On_Off.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Relays_Role_Number_3_Roof_On_Off.TabIndex = 4
+        Me.Def_Relays_Role_Number_3_Roof_On_Off.Text = "3"
         '
         'Label37
         '
@@ -1305,15 +1305,15 @@ Partial Class Config
         '
         'GroupBox_SensorsRole
         '
-        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_2_Rotate_CCW)
-        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_1_Az_Counter)
+        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_2_Shutter_Open)
+        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_1_Scope_At_Park)
         Me.GroupBox_SensorsRole.Controls.Add(Me.Label59)
         Me.GroupBox_SensorsRole.Controls.Add(Me.Label60)
-        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_5_Shutter_Off)
+        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_5_Roof_Close)
         Me.GroupBox_SensorsRole.Controls.Add(Me.Label61)
-        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_4_Shutter_On)
+        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_4_Roof_Open)
         Me.GroupBox_SensorsRole.Controls.Add(Me.Label62)
-        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_3_Home)
+        Me.GroupBox_SensorsRole.Controls.Add(Me.Def_Sensor_Role_Number_3_Shutter_Close)
         Me.GroupBox_SensorsRole.Controls.Add(Me.Label63)
         Me.HelpProvider1.SetHelpKeyword(Me.GroupBox_SensorsRole, "470")
         Me.HelpProvider1.SetHelpNavigator(Me.GroupBox_SensorsRole, System.Windows.Forms.HelpNavigator.TopicId)
@@ -1325,21 +1325,21 @@ Partial Class Config
         Me.GroupBox_SensorsRole.TabStop = False
         Me.GroupBox_SensorsRole.Text = "Role for Sensors Number"
         '
-        'Def_Sensor_Role_Number_2_Rotate_CCW
+        'Def_Sensor_Role_Number_2_Shutter_Open
         '
-        Me.Def_Sensor_Role_Number_2_Rotate_CCW.Location = New System.Drawing.Point(113, 45)
-        Me.Def_Sensor_Role_Number_2_Rotate_CCW.Name = "Def_Sensor_Role_Number_2_Rotate_CCW"
-        Me.Def_Sensor_Role_Number_2_Rotate_CCW.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Sensor_Role_Number_2_Rotate_CCW.TabIndex = 1
-        Me.Def_Sensor_Role_Number_2_Rotate_CCW.Text = "2"
+        Me.Def_Sensor_Role_Number_2_Shutter_Open.Location = New System.Drawing.Point(113, 45)
+        Me.Def_Sensor_Role_Number_2_Shutter_Open.Name = "Def_Sensor_Role_Number_2_Shutter_Open"
+        Me.Def_Sensor_Role_Number_2_Shutter_Open.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Sensor_Role_Number_2_Shutter_Open.TabIndex = 1
+        Me.Def_Sensor_Role_Number_2_Shutter_Open.Text = "2"
         '
-        'Def_Sensor_Role_Number_1_Az_Counter
+        'Def_Sensor_Role_Number_1_Scope_At_Park
         '
-        Me.Def_Sensor_Role_Number_1_Az_Counter.Location = New System.Drawing.Point(113, 19)
-        Me.Def_Sensor_Role_Number_1_Az_Counter.Name = "Def_Sensor_Role_Number_1_Az_Counter"
-        Me.Def_Sensor_Role_Number_1_Az_Counter.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Sensor_Role_Number_1_Az_Counter.TabIndex = 0
-        Me.Def_Sensor_Role_Number_1_Az_Counter.Text = "1"
+        Me.Def_Sensor_Role_Number_1_Scope_At_Park.Location = New System.Drawing.Point(113, 19)
+        Me.Def_Sensor_Role_Number_1_Scope_At_Park.Name = "Def_Sensor_Role_Number_1_Scope_At_Park"
+        Me.Def_Sensor_Role_Number_1_Scope_At_Park.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Sensor_Role_Number_1_Scope_At_Park.TabIndex = 0
+        Me.Def_Sensor_Role_Number_1_Scope_At_Park.Text = "1"
         '
         'Label59
         '
@@ -1359,13 +1359,13 @@ Partial Class Config
         Me.Label60.TabIndex = 3
         Me.Label60.Text = "Roof Open"
         '
-        'Def_Sensor_Role_Number_5_Shutter_Off
+        'Def_Sensor_Role_Number_5_Roof_Close
         '
-        Me.Def_Sensor_Role_Number_5_Shutter_Off.Location = New System.Drawing.Point(113, 123)
-        Me.Def_Sensor_Role_Number_5_Shutter_Off.Name = "Def_Sensor_Role_Number_5_Shutter_Off"
-        Me.Def_Sensor_Role_Number_5_Shutter_Off.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Sensor_Role_Number_5_Shutter_Off.TabIndex = 4
-        Me.Def_Sensor_Role_Number_5_Shutter_Off.Text = "5"
+        Me.Def_Sensor_Role_Number_5_Roof_Close.Location = New System.Drawing.Point(113, 123)
+        Me.Def_Sensor_Role_Number_5_Roof_Close.Name = "Def_Sensor_Role_Number_5_Roof_Close"
+        Me.Def_Sensor_Role_Number_5_Roof_Close.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Sensor_Role_Number_5_Roof_Close.TabIndex = 4
+        Me.Def_Sensor_Role_Number_5_Roof_Close.Text = "5"
         '
         'Label61
         '
@@ -1376,13 +1376,13 @@ Partial Class Config
         Me.Label61.TabIndex = 5
         Me.Label61.Text = "Shutter Close"
         '
-        'Def_Sensor_Role_Number_4_Shutter_On
+        'Def_Sensor_Role_Number_4_Roof_Open
         '
-        Me.Def_Sensor_Role_Number_4_Shutter_On.Location = New System.Drawing.Point(113, 97)
-        Me.Def_Sensor_Role_Number_4_Shutter_On.Name = "Def_Sensor_Role_Number_4_Shutter_On"
-        Me.Def_Sensor_Role_Number_4_Shutter_On.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Sensor_Role_Number_4_Shutter_On.TabIndex = 4
-        Me.Def_Sensor_Role_Number_4_Shutter_On.Text = "4"
+        Me.Def_Sensor_Role_Number_4_Roof_Open.Location = New System.Drawing.Point(113, 97)
+        Me.Def_Sensor_Role_Number_4_Roof_Open.Name = "Def_Sensor_Role_Number_4_Roof_Open"
+        Me.Def_Sensor_Role_Number_4_Roof_Open.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Sensor_Role_Number_4_Roof_Open.TabIndex = 4
+        Me.Def_Sensor_Role_Number_4_Roof_Open.Text = "4"
         '
         'Label62
         '
@@ -1393,13 +1393,13 @@ Partial Class Config
         Me.Label62.TabIndex = 5
         Me.Label62.Text = "Shutter Open"
         '
-        'Def_Sensor_Role_Number_3_Home
+        'Def_Sensor_Role_Number_3_Shutter_Close
         '
-        Me.Def_Sensor_Role_Number_3_Home.Location = New System.Drawing.Point(113, 71)
-        Me.Def_Sensor_Role_Number_3_Home.Name = "Def_Sensor_Role_Number_3_Home"
-        Me.Def_Sensor_Role_Number_3_Home.Size = New System.Drawing.Size(28, 20)
-        Me.Def_Sensor_Role_Number_3_Home.TabIndex = 4
-        Me.Def_Sensor_Role_Number_3_Home.Text = "3"
+        Me.Def_Sensor_Role_Number_3_Shutter_Close.Location = New System.Drawing.Point(113, 71)
+        Me.Def_Sensor_Role_Number_3_Shutter_Close.Name = "Def_Sensor_Role_Number_3_Shutter_Close"
+        Me.Def_Sensor_Role_Number_3_Shutter_Close.Size = New System.Drawing.Size(28, 20)
+        Me.Def_Sensor_Role_Number_3_Shutter_Close.TabIndex = 4
+        Me.Def_Sensor_Role_Number_3_Shutter_Close.Text = "3"
         '
         'Label63
         '

@@ -23,17 +23,16 @@ Partial Public Class Config
         Def_Relays_Name_7.Text = My.Settings.Def_Relays_Name_7
         Def_Relays_Name_8.Text = My.Settings.Def_Relays_Name_8
 
-        ' Relay roles pair a control with a setting by number only. The role words differ between
-        ' the control names and the setting names (Rotation_On_Off against Shutter_On_Off for
-        ' number 1). Keep this list and the one in SaveSettings pairing the same numbers.
-        Def_Relays_Role_Number_1_Rotation_On_Off.Text = My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off
-        Def_Relays_Role_Number_2_Cw_CCw.Text = My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close
-        Def_Relays_Role_Number_3_Shutter_On_Off.Text = My.Settings.Def_Relays_Role_Number_3_Roof_On_Off
-        Def_Relays_Role_Number_4_Shutter_Up_Down.Text = My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close
+        ' Each relay role box holds the setting of its own name. Keep this list and the one in
+        ' SaveSettings pairing the same names.
+        Def_Relays_Role_Number_1_Shutter_On_Off.Text = My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off
+        Def_Relays_Role_Number_2_Shutter_Open_Close.Text = My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close
+        Def_Relays_Role_Number_3_Roof_On_Off.Text = My.Settings.Def_Relays_Role_Number_3_Roof_On_Off
+        Def_Relays_Role_Number_4_Roof_Open_Close.Text = My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close
         Def_Relays_Role_Number_5_Scope_On_Off.Text = My.Settings.Def_Relays_Role_Number_5_Scope_On_Off
         Def_Relays_Role_Number_6_CCD_On_Off.Text = My.Settings.Def_Relays_Role_Number_6_CCD_On_Off
-        Def_Relays_Role_Number_7_Free_1.Text = My.Settings.Def_Relays_Role_Number_7_Light_On_Off
-        Def_Relays_Role_Number_8_Free_2.Text = My.Settings.Def_Relays_Role_Number_8_Fan_On_Off
+        Def_Relays_Role_Number_7_Light_On_Off.Text = My.Settings.Def_Relays_Role_Number_7_Light_On_Off
+        Def_Relays_Role_Number_8_Fan_On_Off.Text = My.Settings.Def_Relays_Role_Number_8_Fan_On_Off
 
         ' Shown as text. SaveSettings writes the box's text back unchanged, so whatever is typed
         ' here is what gets stored.
@@ -48,13 +47,13 @@ Partial Public Class Config
         Def_USBCardAdress.Text = My.Settings.Def_USBCardAdress
         Def_CounterDebounceTime.Text = My.Settings.Def_CounterDebounceTime
         Def_Precision.Text = My.Settings.Def_Precision
-        ' Sensor roles pair by number in the same way (Az_Counter against Scope_At_Park for number
-        ' 1). SaveSettings must use the same pairs.
-        Def_Sensor_Role_Number_1_Az_Counter.Text = My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park
-        Def_Sensor_Role_Number_2_Rotate_CCW.Text = My.Settings.Def_Sensor_Role_Number_2_Shutter_Open
-        Def_Sensor_Role_Number_3_Home.Text = My.Settings.Def_Sensor_Role_Number_3_Shutter_Close
-        Def_Sensor_Role_Number_4_Shutter_On.Text = My.Settings.Def_Sensor_Role_Number_4_Roof_Open
-        Def_Sensor_Role_Number_5_Shutter_Off.Text = My.Settings.Def_Sensor_Role_Number_5_Roof_Close
+        ' The sensor role boxes pair with their settings by name in the same way. SaveSettings must
+        ' use the same pairs.
+        Def_Sensor_Role_Number_1_Scope_At_Park.Text = My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park
+        Def_Sensor_Role_Number_2_Shutter_Open.Text = My.Settings.Def_Sensor_Role_Number_2_Shutter_Open
+        Def_Sensor_Role_Number_3_Shutter_Close.Text = My.Settings.Def_Sensor_Role_Number_3_Shutter_Close
+        Def_Sensor_Role_Number_4_Roof_Open.Text = My.Settings.Def_Sensor_Role_Number_4_Roof_Open
+        Def_Sensor_Role_Number_5_Roof_Close.Text = My.Settings.Def_Sensor_Role_Number_5_Roof_Close
 
         Def_ParkSensorType.Text = My.Settings.Def_ParkSensorType
         Def_TelescopeAtPark_Alt.Text = My.Settings.Def_TelescopeAtPark_Alt
@@ -145,14 +144,14 @@ Partial Public Class Config
         ' Mirrors the relay role pairing in LoadSettings number by number. A control written to a
         ' different setting than it was loaded from would move a role to another relay on the next
         ' load.
-        My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off = Def_Relays_Role_Number_1_Rotation_On_Off.Text
-        My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close = Def_Relays_Role_Number_2_Cw_CCw.Text
-        My.Settings.Def_Relays_Role_Number_3_Roof_On_Off = Def_Relays_Role_Number_3_Shutter_On_Off.Text
-        My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close = Def_Relays_Role_Number_4_Shutter_Up_Down.Text
+        My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off = Def_Relays_Role_Number_1_Shutter_On_Off.Text
+        My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close = Def_Relays_Role_Number_2_Shutter_Open_Close.Text
+        My.Settings.Def_Relays_Role_Number_3_Roof_On_Off = Def_Relays_Role_Number_3_Roof_On_Off.Text
+        My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close = Def_Relays_Role_Number_4_Roof_Open_Close.Text
         My.Settings.Def_Relays_Role_Number_5_Scope_On_Off = Def_Relays_Role_Number_5_Scope_On_Off.Text
         My.Settings.Def_Relays_Role_Number_6_CCD_On_Off = Def_Relays_Role_Number_6_CCD_On_Off.Text
-        My.Settings.Def_Relays_Role_Number_7_Light_On_Off = Def_Relays_Role_Number_7_Free_1.Text
-        My.Settings.Def_Relays_Role_Number_8_Fan_On_Off = Def_Relays_Role_Number_8_Free_2.Text
+        My.Settings.Def_Relays_Role_Number_7_Light_On_Off = Def_Relays_Role_Number_7_Light_On_Off.Text
+        My.Settings.Def_Relays_Role_Number_8_Fan_On_Off = Def_Relays_Role_Number_8_Fan_On_Off.Text
 
         My.Settings.Def_ScopePositionScanInterval = Def_ScopePositionScanInterval.Text
 
@@ -166,11 +165,11 @@ Partial Public Class Config
         My.Settings.Def_CounterDebounceTime = Def_CounterDebounceTime.Text
         My.Settings.Def_Precision = Def_Precision.Text
         ' Same number-to-number pairing as the sensor roles in LoadSettings.
-        My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park = Def_Sensor_Role_Number_1_Az_Counter.Text
-        My.Settings.Def_Sensor_Role_Number_2_Shutter_Open = Def_Sensor_Role_Number_2_Rotate_CCW.Text
-        My.Settings.Def_Sensor_Role_Number_3_Shutter_Close = Def_Sensor_Role_Number_3_Home.Text
-        My.Settings.Def_Sensor_Role_Number_4_Roof_Open = Def_Sensor_Role_Number_4_Shutter_On.Text
-        My.Settings.Def_Sensor_Role_Number_5_Roof_Close = Def_Sensor_Role_Number_5_Shutter_Off.Text
+        My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park = Def_Sensor_Role_Number_1_Scope_At_Park.Text
+        My.Settings.Def_Sensor_Role_Number_2_Shutter_Open = Def_Sensor_Role_Number_2_Shutter_Open.Text
+        My.Settings.Def_Sensor_Role_Number_3_Shutter_Close = Def_Sensor_Role_Number_3_Shutter_Close.Text
+        My.Settings.Def_Sensor_Role_Number_4_Roof_Open = Def_Sensor_Role_Number_4_Roof_Open.Text
+        My.Settings.Def_Sensor_Role_Number_5_Roof_Close = Def_Sensor_Role_Number_5_Roof_Close.Text
 
         My.Settings.Def_ParkSensorType = Def_ParkSensorType.Text
         My.Settings.Def_TelescopeAtPark_Alt = Def_TelescopeAtPark_Alt.Text

@@ -30,21 +30,21 @@ Partial Class Config
     Friend WithEvents Def_Relays_Name_3 As System.Windows.Forms.TextBox
     Friend WithEvents Label26 As System.Windows.Forms.Label
     Friend WithEvents GroupBox_RelaysRole As System.Windows.Forms.GroupBox
-    Friend WithEvents Def_Relays_Role_Number_8_Free_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Relays_Role_Number_8_Fan_On_Off As System.Windows.Forms.TextBox
     Friend WithEvents Label30 As System.Windows.Forms.Label
-    Friend WithEvents Def_Relays_Role_Number_7_Free_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Relays_Role_Number_7_Light_On_Off As System.Windows.Forms.TextBox
     Friend WithEvents Label31 As System.Windows.Forms.Label
     Friend WithEvents Def_Relays_Role_Number_6_CCD_On_Off As System.Windows.Forms.TextBox
     Friend WithEvents Label32 As System.Windows.Forms.Label
-    Friend WithEvents Def_Relays_Role_Number_2_Cw_CCw As System.Windows.Forms.TextBox
-    Friend WithEvents Def_Relays_Role_Number_1_Rotation_On_Off As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Relays_Role_Number_2_Shutter_Open_Close As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Relays_Role_Number_1_Shutter_On_Off As System.Windows.Forms.TextBox
     Friend WithEvents Label33 As System.Windows.Forms.Label
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents Def_Relays_Role_Number_5_Scope_On_Off As System.Windows.Forms.TextBox
     Friend WithEvents Label35 As System.Windows.Forms.Label
-    Friend WithEvents Def_Relays_Role_Number_4_Shutter_Up_Down As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Relays_Role_Number_4_Roof_Open_Close As System.Windows.Forms.TextBox
     Friend WithEvents Label36 As System.Windows.Forms.Label
-    Friend WithEvents Def_Relays_Role_Number_3_Shutter_On_Off As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Relays_Role_Number_3_Roof_On_Off As System.Windows.Forms.TextBox
     Friend WithEvents Label37 As System.Windows.Forms.Label
     Friend WithEvents ButtonSaveSettings As System.Windows.Forms.Button
     Friend WithEvents Button_RestoreDefault As System.Windows.Forms.Button
@@ -62,13 +62,13 @@ Partial Class Config
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents Program As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox_SensorsRole As System.Windows.Forms.GroupBox
-    Friend WithEvents Def_Sensor_Role_Number_2_Rotate_CCW As System.Windows.Forms.TextBox
-    Friend WithEvents Def_Sensor_Role_Number_1_Az_Counter As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Sensor_Role_Number_2_Shutter_Open As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Sensor_Role_Number_1_Scope_At_Park As System.Windows.Forms.TextBox
     Friend WithEvents Label59 As System.Windows.Forms.Label
     Friend WithEvents Label60 As System.Windows.Forms.Label
-    Friend WithEvents Def_Sensor_Role_Number_5_Shutter_Off As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Sensor_Role_Number_5_Roof_Close As System.Windows.Forms.TextBox
     Friend WithEvents Label61 As System.Windows.Forms.Label
-    Friend WithEvents Def_Sensor_Role_Number_4_Shutter_On As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Sensor_Role_Number_4_Roof_Open As System.Windows.Forms.TextBox
     Friend WithEvents Label62 As System.Windows.Forms.Label
-    Friend WithEvents Def_Sensor_Role_Number_3_Home As System.Windows.Forms.TextBox
+    Friend WithEvents Def_Sensor_Role_Number_3_Shutter_Close As System.Windows.Forms.TextBox
 End Class
