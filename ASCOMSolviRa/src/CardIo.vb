@@ -18,12 +18,12 @@ Public Class CardIo
     ''' The match is exact and case-sensitive. An empty or unknown setting falls back to stNoCard.
     ''' </summary>
     Public Function GetCardTypeFromSettings() As TCardTypes
-        Dim StrTypeFromSettings As TCardTypes = TCardTypes.stNoCard
+        Dim CardTypeFromSettings As TCardTypes = TCardTypes.stNoCard
         Select Case My.Settings.Def_IoCardName
-            Case "MiveViaUSB" : StrTypeFromSettings = TCardTypes.stMiveViaUSBCard
-            Case "Vellman K8055" : StrTypeFromSettings = TCardTypes.stVellmanK8055
+            Case "MiveViaUSB" : CardTypeFromSettings = TCardTypes.stMiveViaUSBCard
+            Case "Vellman K8055" : CardTypeFromSettings = TCardTypes.stVellmanK8055
         End Select
-        Return StrTypeFromSettings
+        Return CardTypeFromSettings
     End Function
 
     Private mCardType As TCardTypes = TCardTypes.stNoCard

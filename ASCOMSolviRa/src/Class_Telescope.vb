@@ -139,7 +139,7 @@ Public Class Class_Telescope
         End Get
     End Property
 
-    ReadOnly Property CanSlave() As Boolean
+    ReadOnly Property CanSlew() As Boolean
         Get
             Select Case ScopeType
                 Case "ASCOM"
@@ -468,7 +468,7 @@ errorX:
 
             Case "Telescop Alt Az"
                 If Connect(ScopeType) Then
-                    If CanSlave Then
+                    If CanSlew Then
                         SlewToAltAz(Def_TelescopeAtPark_Alt, Def_TelescopeAtPark_Az, SyncSlave)
                     End If
                     Tracking = False
@@ -476,7 +476,7 @@ errorX:
 
             Case "Hardware AtPark Sensor"
                 If Connect(ScopeType) Then
-                    If CanSlave Then
+                    If CanSlew Then
                         SlewToAltAz(Def_TelescopeAtPark_Alt, Def_TelescopeAtPark_Az, SyncSlave)
                     End If
                     Tracking = False

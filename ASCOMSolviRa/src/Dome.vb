@@ -63,7 +63,7 @@ Public Class Dome
     ''' Delegates to MyRoof. This class keeps no roof state of its own.
     ''' </summary>
     Public Sub AbortSlew() Implements ASCOM.Interface.IDome.AbortSlew
-        MyRoof.AbortSlave()
+        MyRoof.AbortSlew()
     End Sub
 
     Public ReadOnly Property Altitude() As Double Implements ASCOM.Interface.IDome.Altitude
@@ -242,7 +242,7 @@ Public Class Dome
 
     Public Property Slaved() As Boolean Implements ASCOM.Interface.IDome.Slaved
         Get
-            Return MyRoof.Sleved()
+            Return MyRoof.Slaved()
         End Get
         Set(ByVal Value As Boolean)
             Throw New PropertyNotImplementedException("Slaved", True)

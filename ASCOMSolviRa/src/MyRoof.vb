@@ -129,7 +129,7 @@ Public Module MyRoof
         Action = MiveViaCard.TAction.doNothing
     End Sub
 
-    Public Sub AbortSlave()
+    Public Sub AbortSlew()
         ScriptAction = 0
         Action = MiveViaCard.TAction.doNothing
         card.RoofStop = CheckState.Checked
@@ -220,7 +220,7 @@ Public Module MyRoof
     ''' <summary>
     ''' A roll-off roof does not follow the telescope.
     ''' </summary>
-    Public Function Sleved() As Boolean
+    Public Function Slaved() As Boolean
         Return False
     End Function
 
