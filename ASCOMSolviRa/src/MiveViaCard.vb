@@ -110,51 +110,23 @@ Public Class MiveViaCard
     Private Sub GetOutRoleFromDefSettings()
         ' The setting is converted to the enum without a range check. A value outside 1..8 is
         ' stored as is and later sent as a channel number.
-        Dim TDef As TOutRole
-
-        TDef = My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off
-        OutRole(TOutRole.ShutterOnOff) = TDef
-
-        TDef = My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close
-        OutRole(TOutRole.ShutterOpenClose) = TDef
-
-        TDef = My.Settings.Def_Relays_Role_Number_3_Roof_On_Off
-        OutRole(TOutRole.RoofOnOff) = TDef
-
-        TDef = My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close
-        OutRole(TOutRole.RoofOpenClose) = TDef
-
-        TDef = My.Settings.Def_Relays_Role_Number_5_Scope_On_Off
-        OutRole(TOutRole.TelescopeOnOff) = TDef
-
-        TDef = My.Settings.Def_Relays_Role_Number_6_CCD_On_Off
-        OutRole(TOutRole.CCDOnOff) = TDef
-
-        TDef = My.Settings.Def_Relays_Role_Number_7_Light_On_Off
-        OutRole(TOutRole.LightOnOff) = TDef
-
-        TDef = My.Settings.Def_Relays_Role_Number_8_Fan_On_Off
-        OutRole(TOutRole.FanOnOff) = TDef
+        OutRole(TOutRole.ShutterOnOff) = My.Settings.Def_Relays_Role_Number_1_Shutter_On_Off
+        OutRole(TOutRole.ShutterOpenClose) = My.Settings.Def_Relays_Role_Number_2_Shutter_Open_Close
+        OutRole(TOutRole.RoofOnOff) = My.Settings.Def_Relays_Role_Number_3_Roof_On_Off
+        OutRole(TOutRole.RoofOpenClose) = My.Settings.Def_Relays_Role_Number_4_Roof_Open_Close
+        OutRole(TOutRole.TelescopeOnOff) = My.Settings.Def_Relays_Role_Number_5_Scope_On_Off
+        OutRole(TOutRole.CCDOnOff) = My.Settings.Def_Relays_Role_Number_6_CCD_On_Off
+        OutRole(TOutRole.LightOnOff) = My.Settings.Def_Relays_Role_Number_7_Light_On_Off
+        OutRole(TOutRole.FanOnOff) = My.Settings.Def_Relays_Role_Number_8_Fan_On_Off
 
     End Sub
 
     Private Sub GetInputRoleFromDefSettings()
-        Dim TDef As TInpRole
-
-        TDef = My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park
-        InpRole(TInpRole.TelescopeAtPark) = TDef
-
-        TDef = My.Settings.Def_Sensor_Role_Number_2_Shutter_Open
-        InpRole(TInpRole.ShutterOpen) = TDef
-
-        TDef = My.Settings.Def_Sensor_Role_Number_3_Shutter_Close
-        InpRole(TInpRole.ShutterClose) = TDef
-
-        TDef = My.Settings.Def_Sensor_Role_Number_4_Roof_Open
-        InpRole(TInpRole.RoofOpen) = TDef
-
-        TDef = My.Settings.Def_Sensor_Role_Number_5_Roof_Close
-        InpRole(TInpRole.RoofClose) = TDef
+        InpRole(TInpRole.TelescopeAtPark) = My.Settings.Def_Sensor_Role_Number_1_Scope_At_Park
+        InpRole(TInpRole.ShutterOpen) = My.Settings.Def_Sensor_Role_Number_2_Shutter_Open
+        InpRole(TInpRole.ShutterClose) = My.Settings.Def_Sensor_Role_Number_3_Shutter_Close
+        InpRole(TInpRole.RoofOpen) = My.Settings.Def_Sensor_Role_Number_4_Roof_Open
+        InpRole(TInpRole.RoofClose) = My.Settings.Def_Sensor_Role_Number_5_Roof_Close
 
     End Sub
 
@@ -492,10 +464,8 @@ Public Class MiveViaCard
 
         If CardCounts > 0 Then
 
-            Dim I As Integer = 0
-
             ' Only the first device in the list is opened.
-            CardHandler = Card.OpenDevices(CardList(I), ErrorNum)
+            CardHandler = Card.OpenDevices(CardList(0), ErrorNum)
 
 
             ' Counter limits are set only when opening reported no error. The handle is
@@ -552,11 +522,10 @@ Public Class MiveViaCard
     ' byte = 8 bit 
     Shared Function getBit(ByVal value As Integer, ByVal BitNumber As Integer) As CheckState
 
-        Dim myBitArray As New BitArray(BitConverter.GetBytes(value)), Bit As Boolean
+        Dim myBitArray As New BitArray(BitConverter.GetBytes(value))
 
         If myBitArray.Length >= BitNumber Then
-            Bit = myBitArray(BitNumber)
-            If Bit Then Return CheckState.Checked Else Return CheckState.Unchecked
+            If myBitArray(BitNumber) Then Return CheckState.Checked Else Return CheckState.Unchecked
         End If
 
     End Function
